@@ -31,7 +31,7 @@ Partial Public Class Form1
     Private strPswSvr As String = "PASSWORD"
     Private strVerSvr As String = "010010"
     Private strAccBD As String = "010010"
-    Dim claInstServSie As New claseInstServJalsanix
+    Dim claInstServSie As New claseInstServSierra
     '' =======================================================
     Dim dblLic As Double
     Dim strRegPrm As RegistroParametro
@@ -39,7 +39,7 @@ Partial Public Class Form1
     Dim FuncCls As New EncDecMD5
 
     ''Copiado de Menu 20110815
-    Dim strPathDocs As String = Mid(CurDir, 1, 2) & "\JalsanixDocs"
+    Dim strPathDocs As String = Mid(CurDir, 1, 2) & "\SierraDocs"
     Dim strPF As String
     Dim strVer As String
     ''===========================
@@ -47,7 +47,7 @@ Partial Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Verificar si ya hay una instancia corriendo
-        If Not File.Exists(strPathDocs & "\jalsanix.txt") Then
+        If Not File.Exists(strPathDocs & "\sierra.txt") Then
             ' The count includes this process, so more than one means another copy is running.
             If Diagnostics.Process.GetProcessesByName(Diagnostics.Process.GetCurrentProcess.ProcessName).Length > 1 Then
                 Beep()
@@ -67,7 +67,7 @@ Partial Public Class Form1
             strPF = Environment.GetEnvironmentVariable("programfiles")
         End If
 
-        claInstServSie.Instalar_ServicioJalsanix()
+        claInstServSie.Instalar_ServicioSierra()
 
 
         Dim objMC As New Management.ManagementClass("Win32_NetworkAdapterConfiguration")

@@ -49,26 +49,26 @@ Public Class Form1
     ''' Every path here uses the drive of the working directory at construction time, e.g. "C:"
     ''' gives "C:\JalsanixDocs". A UNC working directory yields "\\" as the prefix.
     ''' </summary>
-    Dim strPathJalsanixDocs As String = Mid(CurDir(), 1, 2) + "\JalsanixDocs"
-    Dim strPathJalsanixDocsLoc As String = Mid(CurDir(), 1, 2) + "\JalsanixDocs\Loc"
-    Dim strPathJalsanixDocsRed As String = Mid(CurDir(), 1, 2) + "\JalsanixDocs\Red"
-    Dim strPathJalsanixDocsErp As String = Mid(CurDir(), 1, 2) + "\JalsanixDocs\Erp"
+    Dim strPathJalsanixDocs As String = Mid(CurDir(), 1, 2) + "\SierraDocs"
+    Dim strPathJalsanixDocsLoc As String = Mid(CurDir(), 1, 2) + "\SierraDocs\Loc"
+    Dim strPathJalsanixDocsRed As String = Mid(CurDir(), 1, 2) + "\SierraDocs\Red"
+    Dim strPathJalsanixDocsErp As String = Mid(CurDir(), 1, 2) + "\SierraDocs\Erp"
     Dim ExisteCarpeta As Boolean
     Dim strNombre As String
     Dim intIndx As Integer
     '</Proveedor de Datos>
 
     '<Leer servidor autorizado>
-    Dim strPathDocs As String = Mid(CurDir(), 1, 2) + "\JalsanixDocs"
+    Dim strPathDocs As String = Mid(CurDir(), 1, 2) + "\SierraDocs"
     '</Leer servidor autorizado>
 
     '<Instalar SSpsw>
-    Dim strDirUti As String = "\Utilerias Jalsanix\Utilerias de Base de Datos SQL\"
+    Dim strDirUti As String = "\Utilerias Sierra\Utilerias de Base de Datos SQL\"
     Dim claInstSS As New claseInstalarSS
     '</Instalar SSpsw>
 
     '<Servicio JalsanixServer>
-    Dim claInstServSie As New claseInstServJalsanix
+    Dim claInstServSie As New claseInstServSierra
     '</Servicio JalsanixServer>
 
     '<Seguridad de Licencias>
@@ -104,7 +104,7 @@ Public Class Form1
 
         ' When jalsanix.txt exists the single-instance check is skipped. The count includes this
         ' process, so more than 1 means another copy is running.
-        If Not File.Exists(strPathJalsanixDocs + "\jalsanix.txt") Then
+        If Not File.Exists(strPathJalsanixDocs + "\sierra.txt") Then
             If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
                 Beep()
                 MessageBox.Show("Este sistema ya está en ejecución...", _
@@ -125,11 +125,11 @@ Public Class Form1
         End If
         '------------------------ Para obtener el folder de Program Files .X86
 
-        claInstServSie.Instalar_ServicioJalsanix()
+        claInstServSie.Instalar_ServicioSierra()
 
         ' Only the first line of SqlServer.txt is read, trimmed. Without the file the default host
         ' is used. mPathUrl below is built from mSvr.
-        strSqlServer = Mid(CurDir(), 1, 2) + "\JalsanixDocs\SqlServer.txt"
+        strSqlServer = Mid(CurDir(), 1, 2) + "\SierraDocs\SqlServer.txt"
         If File.Exists(strSqlServer) Then
             FileOpen(1, strSqlServer, OpenMode.Input)
             strLinea = LineInput(1)
