@@ -95,7 +95,9 @@ Module Module1
     Public modPer As String
     Public mTit As String
     Public modAutorizacion As String
-    Public modPassword As String
+    Public modPassword As Boolean
+    Public mMac As String
+    Public modNomSvr As String
 
     Public strTipo As String
     Public strActividad As String

@@ -8,7 +8,7 @@ Imports System.ServiceProcess
 ''' saves the choice.
 ''' </summary>
 Public Class Form1
-    Private frmAcceso As New AccesoSierra
+    Private frmAcceso As New frmSeg_Acceso
     Private strFue As String
     Dim BolErrorServidor As Boolean
     Dim strRegistro As String
@@ -139,6 +139,9 @@ Public Class Form1
             Me.Close()
             Exit Sub
         End If
+        claServidor.Leer_servidor()
+        modstrBDSEG = "BDSeg"
+        modstrCnnBDSEG = "Data Source=" & modSvrSql & ";User ID=sa;Password=" & modPswSql & ";Initial Catalog=" & modstrBDSEG
         frmAcceso.ShowDialog()
         If Not modPassword Then
             MessageBox.Show("Clave no autorizada", "Acceso no autorizado", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -53,6 +53,9 @@ Module Module1
     Public mstrPathSvrSqlSft As String
     Public mBolErrorSS As String
     Public intLongReg As Integer = 1024
+    Public modstrBDSEG As String
+    Public modstrCnnBDSEG As String
+    Public modErr As Boolean
     ''' <summary>
     ''' Every field is held as a String, including the counts and the status code.
     ''' </summary>
@@ -70,6 +73,9 @@ Module Module1
         Dim LicPc As String          'Licencia Válida para PC Local
         Dim Cnx As String            'Tipo de Conexión
         Dim ValidBin As String       'Validación para conexión Binary
+    End Structure
+    Public Structure RegistroParametro
+        Dim Registro As String
     End Structure
     Public Structure RegistroServidor
         Dim RegistroSql As String    'Nombre del Servidor SQL

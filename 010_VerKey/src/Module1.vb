@@ -132,5 +132,8 @@ Module Module1
     Friend mBolValUtiKeyDoc As Boolean
 
     Friend mSta As String
+    Friend mPosAut, mRemAut, mTabAut, mCelAut As String
+    Friend mintCnx As Integer
+    Friend mPolAct, mPolSis, mPolSop, mPolRen, mVecAutPdv As String
 
 End Module

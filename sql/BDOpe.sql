@@ -1,0 +1,5 @@
+-- BDOpe: clientes.
+CREATE TABLE OpeCli (
+    OpeCli_Cve TEXT PRIMARY KEY,
+    OpeCli_Nombre TEXT
+);
