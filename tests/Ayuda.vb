@@ -1,0 +1,93 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Lo común a las pruebas: la carpeta que hace de unidad (/v, con /v/x como directorio de trabajo),
+''' Program Files, los mensajes que muestran los programas (se anotan y se cierran solos) y el
+''' acceso a los miembros privados de los formularios.
+''' </summary>
+Friend Module Ayuda
+
+    Friend Const Unidad As String = "/v"
+    Friend Mensajes As New List(Of String)
+    Friend Respuesta As DialogResult = DialogResult.Yes
+    Friend AlDialogo As Action(Of Form)
+    Private tmrDialogos As Timer
+    Private lstVistos As New List(Of Form)
+
+    ''' <summary>Deja la unidad vacía salvo las carpetas pedidas y fija el directorio de trabajo.</summary>
+    Friend Sub Preparar(ParamArray carpetas() As String)
+        Environment.SetEnvironmentVariable("programfiles", Unidad & "/pf")
+        If Directory.Exists(Unidad) Then Directory.Delete(Unidad, True)
+        Directory.CreateDirectory(Unidad & "/x")
+        For Each strCarpeta As String In carpetas
+            Directory.CreateDirectory(Unidad & "/" & strCarpeta)
+        Next
+        ChDir(Unidad & "/x")
+        Mensajes.Clear()
+        Respuesta = DialogResult.Yes
+        AlDialogo = Nothing
+        If tmrDialogos Is Nothing Then
+            tmrDialogos = New Timer With {.Interval = 50}
+            AddHandler tmrDialogos.Tick, AddressOf Revisar_dialogos
+        End If
+        tmrDialogos.Start()
+    End Sub
+
+    Friend Function Archivo(ByVal strRuta As String) As String
+        Return Unidad & "/" & strRuta
+    End Function
+
+    ''' <summary>Cierra cada MessageBox anotando su texto, y pasa cada otro diálogo a AlDialogo.</summary>
+    Private Sub Revisar_dialogos(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not frm.Modal OrElse lstVistos.Contains(frm) Then Continue For
+            If frm.GetType().Name = "MessageBoxForm" Then
+                Dim strTexto As Object = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+                Mensajes.Add(frm.Text & ": " & CStr(strTexto))
+                frm.DialogResult = Respuesta
+            ElseIf AlDialogo IsNot Nothing Then
+                lstVistos.Add(frm)
+                AlDialogo(frm)
+            End If
+        Next
+    End Sub
+
+    Friend Function Vio(ByVal strTexto As String) As Boolean
+        Return Mensajes.Any(Function(m) m.Contains(strTexto))
+    End Function
+
+    Friend Function Llamar(ByVal objeto As Object, ByVal strMetodo As String, ParamArray args() As Object) As Object
+        Return objeto.GetType().GetMethod(strMetodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(objeto, args)
+    End Function
+
+    Friend Function Campo(ByVal objeto As Object, ByVal strCampo As String) As Object
+        Return objeto.GetType().GetField(strCampo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(objeto)
+    End Function
+
+    Friend Sub Asignar(ByVal objeto As Object, ByVal strCampo As String, ByVal valor As Object)
+        objeto.GetType().GetField(strCampo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(objeto, valor)
+    End Sub
+
+    ''' <summary>Pulsa el botón de índice intBoton de una barra ToolBar, como un click.</summary>
+    Friend Sub Pulsar(ByVal barra As ToolBar, ByVal intBoton As Integer)
+        Llamar(barra, "OnButtonClick", New ToolBarButtonClickEventArgs(barra.Buttons(intBoton)))
+    End Sub
+
+    ''' <summary>Abre un formulario (corre su Load) y deja pasar sus mensajes.</summary>
+    Friend Function Abrir(Of T As Form)(ByVal frm As T) As T
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ''' <summary>Ejecuta SQL en un catálogo del servidor SQL (el stand-in de stubs/SqlServer).</summary>
+    Friend Function Sql(ByVal strCatalogo As String, ByVal strSql As String) As Object
+        Using cnn As New SqlConnection("Data Source=(local);User ID=sa;Password=x;Initial Catalog=" & strCatalogo)
+            cnn.Open()
+            Return New SqlCommand(strSql, cnn).ExecuteScalar()
+        End Using
+    End Function
+
+End Module
