@@ -87,9 +87,9 @@ Partial Public Class Form1
 
                 If Len(Dir(strPathLicPc)) = 0 Then
                     Try
-                        ' Relative to the root of the current drive, like the paths above; an
+                        ' On the drive of the current directory, like the paths above; an
                         ' existing folder raises an error, which is ignored.
-                        MkDir("\WinLic")
+                        MkDir(Mid(CurDir, 1, 2) & "\WinLic")
                     Catch ex As Exception
                     End Try
                 End If
