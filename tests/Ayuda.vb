@@ -49,14 +49,16 @@ Friend Module Ayuda
                 frm.DialogResult = Respuesta
             ElseIf AlDialogo IsNot Nothing Then
                 lstVistos.Add(frm)
-                AlDialogo(frm)
+                Dim accion As Action(Of Form) = AlDialogo
+                frm.BeginInvoke(Sub() accion(frm))
             End If
         Next
     End Sub
 
-    Friend Function Vio(ByVal strTexto As String) As Boolean
-        Return Mensajes.Any(Function(m) m.Contains(strTexto))
-    End Function
+    ''' <summary>Falla si ningún mensaje mostrado contiene el texto.</summary>
+    Friend Sub Vio(ByVal strTexto As String)
+        Assert.True(Mensajes.Any(Function(m) m.Contains(strTexto)), "Mensajes: " & String.Join(" | ", Mensajes))
+    End Sub
 
     Friend Function Llamar(ByVal objeto As Object, ByVal strMetodo As String, ParamArray args() As Object) As Object
         Return objeto.GetType().GetMethod(strMetodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(objeto, args)

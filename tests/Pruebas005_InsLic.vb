@@ -12,7 +12,7 @@ Public Class Pruebas005_InsLic
         frm.btnInstalar.PerformClick()
         Assert.Equal("dos", File.ReadAllText(Archivo("WinLic/SS000000.key")))
         Assert.True(frm.IsDisposed OrElse Not frm.Visible)
-        Assert.True(Vio("Licencia 000456 instalada"))
+        Vio("Licencia 000456 instalada")
     End Sub
 
     <Fact>
