@@ -84,6 +84,12 @@ Friend Module Ayuda
         Return frm
     End Function
 
+    ''' <summary>Guarda WinLic\LicSvr.key como lo graba claseServidor: servidor (50), clave (8), modo y modos permitidos.</summary>
+    Friend Sub Guardar_servidor(ByVal strServidor As String, ByVal strAccBD As String, ByVal strAccBD2 As String)
+        Directory.CreateDirectory(Archivo("WinLic"))
+        File.WriteAllText(Archivo("WinLic/LicSvr.key"), New NomSvr.EncDecMD5().EncryptPassword(strServidor.PadRight(50) & Space(8) & strAccBD & strAccBD2))
+    End Sub
+
     ''' <summary>Ejecuta SQL en un catálogo del servidor SQL (el stand-in de stubs/SqlServer).</summary>
     Friend Function Sql(ByVal strCatalogo As String, ByVal strSql As String) As Object
         Using cnn As New SqlConnection("Data Source=(local);User ID=sa;Password=x;Initial Catalog=" & strCatalogo)

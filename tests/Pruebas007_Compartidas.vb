@@ -17,11 +17,11 @@ Public Class Pruebas007_Compartidas
         Preparar("pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
         Dim cls As New NomSvr.claseInstalarSS
         cls.Instalar_PswSS()
-        Assert.Equal("<password>", NomSvr.Module1.mPswUsr)
+        Assert.Equal("<clave>", NomSvr.Module1.mPswUsr)
         Assert.Equal(Today, CDate(NomSvr.Module1.mFecVal))
         Dim strSsDat As String = Archivo("pf/Utilerias Sierra/Utilerias de Base de Datos SQL/ss.dat")
         Dim enc As New NomSvr.EncDecMD5
-        File.WriteAllText(strSsDat, enc.EncryptPassword(enc.DecryptPassword(File.ReadAllLines(strSsDat)(0)).Substring(0, 160) & "2099-01-01"))
+        File.WriteAllText(strSsDat, enc.EncryptPassword(enc.DecryptPassword(File.ReadAllLines(strSsDat)(0)).Substring(0, 64) & "2099-01-01"))
         cls.Instalar_PswSS()
         Assert.Equal("2099-01-01", NomSvr.Module1.mFecVal)
     End Sub
