@@ -1,0 +1,90 @@
+Public Class Pruebas008_ZenleLix
+
+    Private Function Arrancar() As ZenleLix.Form1
+        Preparar("SierraDocs/Imag", "SierraDocs/Red", "SierraLics", "pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
+        File.WriteAllText(Archivo("SierraDocs/sierra.txt"), "")
+        File.WriteAllText(Archivo("SierraDocs/Red/localhost"), "ico")
+        File.WriteAllText(Archivo("SierraLics/SS000123.key"), "llave uno")
+        File.WriteAllText(Archivo("SierraLics/SS000456.key"), "llave dos")
+        Guardar_servidor("localhost", "010010", "010010")
+        Sql("BDSeg", "DELETE FROM SegLicencias; INSERT INTO SegLicencias VALUES ('000123', 'Fiscal Uno', 'C1', 'Comercial Uno')")
+        Return Abrir(New ZenleLix.Form1)
+    End Function
+
+    <Fact>
+    Public Sub Arranque_lista_las_licencias_con_su_nombre_comercial()
+        Dim frm = Arrancar()
+        Vio("Licencia temporal")
+        Vio("Ejecute Licencia Pc en Servidor")
+        Assert.Equal("Data Source=localhost;User ID=sa;Password=<clave>;Initial Catalog=BDSeg", ZenleLix.Module1.modstrCnnBDSEG)
+        Assert.Equal("localhost", frm.sbaPrincipal.Panels(1).Text)
+        Dim items = frm.cmbLic.Items.Cast(Of String).OrderBy(Function(s) s).ToArray()
+        Assert.Equal(2, items.Length)
+        Assert.StartsWith("000123", items(0))
+        Assert.EndsWith("-  Comercial Uno", items(0))
+        Assert.StartsWith("000456", items(1))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Elegir_licencia_la_instala_y_reescribe_LicSvr()
+        Dim frm = Arrancar()
+        Dim intI As Integer = frm.cmbLic.Items.Cast(Of String).ToList().FindIndex(Function(s) s.StartsWith("000456"))
+        frm.cmbLic.SelectedIndex = intI
+        ' Detrás de la lectura de la llave (Leer_ConexionAut), que dejaría sus modos permitidos:
+        ZenleLix.Module1.modAccBD2 = "010110"
+        Llamar(frm, "Copia_SierraLicsSS_WinLic00")
+        Llamar(frm, "Grabar_conexionAutLicSvr")
+        Llamar(frm, "Define_conexion")
+        Llamar(frm, "Exhibe_modSvrSql")
+        Llamar(frm, "Autorizar_Cnx")
+        Assert.Equal("llave dos", File.ReadAllText(Archivo("WinLic/SS000000.key")))
+        Assert.Equal("localhost".PadRight(50) & Space(8) & "010010" & "010110", New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
+        Assert.True(frm.radRed.Enabled)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Grabar_valida_guarda_y_cierra()
+        Dim frm = Arrancar()
+        ZenleLix.Module1.modAccBD2 = "010110"
+        Llamar(frm, "Autorizar_Cnx")
+        frm.radRed.Checked = True
+        frm.cmbRed.SelectedItem = "localhost"
+        Pulsar(frm.tbaPrincipal, 4)
+        Vio("Servidor: localhost  " & vbCr & "AUTORIZADO")
+        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+        Assert.StartsWith("localhost".PadRight(50), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ServLoc_guarda_el_servidor_que_responde_y_rechaza_el_que_no()
+        Preparar("WinLic")
+        Dim dlg = Abrir(New ZenleLix.ServLoc)
+        Assert.Equal("Servidor LOCAL", dlg.Text)
+        dlg.txtLoc.Text = "nadie.invalid"
+        Pulsar(dlg.tbaPrincipal, 2)
+        Vio("nadie.invalid inválido")
+        Assert.False(File.Exists(Archivo("WinLic/SvrLoc")))
+        dlg.txtLoc.Text = "localhost"
+        Pulsar(dlg.tbaPrincipal, 2)
+        Vio("localhost autorizado")
+        Assert.Equal("000" & "localhost".PadRight(60), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/SvrLoc"))(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Local_abre_ServLoc_e_Info_su_ventana()
+        Dim frm = Arrancar()
+        Directory.CreateDirectory(Archivo("WinLic"))
+        Dim titulos As New List(Of String)
+        AlDialogo = Sub(dlg)
+                        titulos.Add(dlg.Text)
+                        dlg.Close()
+                    End Sub
+        frm.cmLoc.PerformClick()
+        Pulsar(frm.tbaPrincipal, 2)
+        Assert.Equal({"Servidor LOCAL", "Información de los tipos de conexión"}, titulos.ToArray())
+        frm.Close()
+    End Sub
+
+End Class
