@@ -42,7 +42,7 @@ Friend Module Ayuda
     ''' <summary>Cierra cada MessageBox anotando su texto, y pasa cada otro diálogo a AlDialogo.</summary>
     Private Sub Revisar_dialogos(ByVal sender As Object, ByVal e As EventArgs)
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not frm.Modal OrElse lstVistos.Contains(frm) Then Continue For
+            If lstVistos.Contains(frm) OrElse Not frm.Visible Then Continue For
             If frm.GetType().Name = "MessageBoxForm" Then
                 Dim strTexto As Object = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
                 Mensajes.Add(frm.Text & ": " & CStr(strTexto))
@@ -50,7 +50,14 @@ Friend Module Ayuda
             ElseIf AlDialogo IsNot Nothing Then
                 lstVistos.Add(frm)
                 Dim accion As Action(Of Form) = AlDialogo
-                frm.BeginInvoke(Sub() accion(frm))
+                frm.BeginInvoke(Sub()
+                                    Try
+                                        accion(frm)
+                                    Catch ex As Exception
+                                        Mensajes.Add("Excepción en el diálogo: " & ex.ToString())
+                                        frm.Close()
+                                    End Try
+                                End Sub)
             End If
         Next
     End Sub
@@ -79,6 +86,7 @@ Friend Module Ayuda
 
     ''' <summary>Abre un formulario (corre su Load) y deja pasar sus mensajes.</summary>
     Friend Function Abrir(Of T As Form)(ByVal frm As T) As T
+        lstVistos.Add(frm)
         frm.Show()
         Application.DoEvents()
         Return frm

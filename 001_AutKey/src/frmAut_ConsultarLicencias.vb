@@ -262,7 +262,6 @@ Public Class frmAut_ConsultarLicencias
             'Exhibir la tabla en el grid....
             If dasLicencias IsNot Nothing Then
                 grdLicencias.DataSource = dasLicencias.Tables("AutLicencias")
-                grdLicencias.TableStyles.Add(DataGridTableStyle1)
                 davLicencias = dasLicencias.Tables("AutLicencias").DefaultView
                 If grdLicencias.CurrentRowIndex <> -1 Then
                     grdLicencias.Select(0)

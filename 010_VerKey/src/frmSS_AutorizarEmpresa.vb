@@ -145,7 +145,6 @@ Public Class frmSS_AutorizarEmpresa
             dapLicencias.Fill(dasLicencias, "SegLicencias")
             If Not dasLicencias Is Nothing Then
                 grdLicencias.DataSource = dasLicencias.Tables.Item("SegLicencias")
-                grdLicencias.TableStyles.Add(Me.DataGridTableStyle1)
                 davLicencias = dasLicencias.Tables.Item("SegLicencias").DefaultView
                 ' Presets the module fields to the first row, so they hold a company even without
                 ' a choice.
