@@ -410,7 +410,8 @@ Public Class Form1
                 davCdx = New DataView
                 davCdx = dasCdx.Tables.Item("grdCdx").DefaultView
                 grdCdx.DataSource = davCdx
-                If Not grdCdx.CurrentRowIndex = -1 Then
+                ' Rows, not CurrentRowIndex: mono's DataGrid gives row 0 for an empty list too.
+                If davCdx.Count > 0 Then
                     bolExiste = True
                     grdCdx.Select(0)
                 End If
