@@ -10,7 +10,8 @@ Public Class Pruebas001_AutKey
             "('000002222222', '000002', '222222', '100034', 'Beta', 'CB', '2026-02-15', 'NOROESTE', 'G2', 5, 2, 0, '1')," &
             "('000003333333', '000003', '333333', '100056', 'Gama', 'CC', '2026-03-15', 'SUR', 'H1', 90, 3, 250, '1')," &
             "('000004444444', '000004', '444444', '100078', 'Delta', 'CD', '2026-04-15', 'NORTE', 'G1', 30, 1, 0, '0')," &
-            "('000005000000', '000005', '000000', '100090', 'Epsilon', 'CE', '2026-05-15', 'NORTE', 'G1', 30, 1, 0, '1')")
+            "('000005000000', '000005', '000000', '100090', 'Epsilon', 'CE', '2026-05-15', 'NORTE', 'G1', 30, 1, 0, '1')," &
+            "('000006666666', '000006', '666666', '100078', 'Zeta', 'CZ', '2026-06-15', 'ESTE', 'K1', 60, 4, 0, '1')")
         AutKey.Module1.modstrCnnBDAUT = Cnn & "BDAut"
         AutKey.Module1.modstrCnnBDCxc = Cnn & "BDCxc"
         AutKey.Module1.modstrCnnBDOpe = Cnn & "BDOpe"
@@ -43,7 +44,7 @@ Public Class Pruebas001_AutKey
         Assert.True(AutKey.Module1.modPassword)
         Assert.Equal("Ana", AutKey.Module1.modNombreUsuarioAcceso)
         Assert.Equal(Cnn.Replace("Password=x", "Password=") & "BDOpe", AutKey.Module1.modstrCnnBDOpe)
-        Assert.Equal(3, intFilas)
+        Assert.Equal(4, intFilas)
     End Sub
 
     <Fact>
@@ -74,17 +75,17 @@ Public Class Pruebas001_AutKey
         Preparar()
         Cargar_licencias()
         Dim frm = Abrir(New AutKey.frmAut_ConsultarLicencias)
-        Assert.Equal({"000001", "000002", "000003"}, Licencias(frm))
-        Assert.Equal("3", frm.lblTot.Text)
+        Assert.Equal({"000001", "000002", "000003", "000006"}, Licencias(frm))
+        Assert.Equal("4", frm.lblTot.Text)
         frm.txtZon.Text = "NOR"
         Assert.Equal({"000001", "000002"}, Licencias(frm))
         frm.txtGpo.Text = "G2"
         Assert.Equal({"000002"}, Licencias(frm))
         Pulsar(frm.tbaPrincipal, 6)
-        Assert.Equal("3", frm.lblTot.Text)
+        Assert.Equal("4", frm.lblTot.Text)
         frm.cmbSigno.SelectedItem = ">"
         frm.ctxtDias.Text = "10"
-        Assert.Equal({"000001", "000003"}, Licencias(frm))
+        Assert.Equal({"000001", "000003", "000006"}, Licencias(frm))
         frm.cmbPer.SelectedIndex = 1
         Assert.Equal({"000001"}, Licencias(frm))
         Pulsar(frm.tbaPrincipal, 6)
@@ -108,12 +109,12 @@ Public Class Pruebas001_AutKey
         Dim strHoy As String = Format(Today, "yyyyMMdd")
         Dim strAyer As String = Format(Today.AddDays(-1), "yyyyMMdd")
         Dim strMañana As String = Format(Today.AddDays(1), "yyyyMMdd")
-        Sql("BDOpe", "DELETE FROM OpeCli; INSERT INTO OpeCli VALUES ('00012', 'Alfa'), ('00034', 'Beta')")
+        Sql("BDOpe", "DELETE FROM OpeCli; INSERT INTO OpeCli VALUES ('00012', 'Alfa'), ('00034', 'Beta'), ('00078', 'Zeta')")
         Sql("BDCxc", "DELETE FROM CxcDocumentos; INSERT INTO CxcDocumentos VALUES " &
             "('00012', 1500, 0, '" & strAyer & "', '" & strAyer & "'), ('00012', 700, 0, '" & strMañana & "', '" & strHoy & "')," &
             "('00012', 0, 400, '', '" & strHoy & "'), ('00012', 0, 900, '', '" & strMañana & "')," &
             "('00034', 1500, 0, '" & strAyer & "', '" & strAyer & "'), ('00034', 0, 1800, '', '" & strHoy & "')," &
-            "('00056', 5000, 0, '" & strAyer & "', '" & strAyer & "')")
+            "('00056', 5000, 0, '" & strAyer & "', '" & strAyer & "'), ('00078', 700, 0, '" & strAyer & "', '" & strAyer & "')")
         Dim frm = Abrir(New AutKey.frmAut_ConsultarLicencias)
         Pulsar(frm.tbaPrincipal, 8)
         Dim dav = DirectCast(Campo(frm, "davLicencias"), DataView)
@@ -121,6 +122,7 @@ Public Class Pruebas001_AutKey
         Assert.Equal(1100D, saldos("000001"))
         Assert.Equal(0D, saldos("000002"))
         Assert.Equal(250D, saldos("000003"))
+        Assert.Equal(700D, saldos("000006"))
         frm.Close()
     End Sub
 
