@@ -40,7 +40,7 @@ Partial Public Class Form1
         Me.lblMac.ForeColor = System.Drawing.Color.Red
         Me.lblMac.Location = New System.Drawing.Point(16, 32)
         Me.lblMac.Name = "lblMac"
-        Me.lblMac.Size = New System.Drawing.Size(112, 24)
+        Me.lblMac.Size = New System.Drawing.Size(112, 28)
         Me.lblMac.TabIndex = 0
         Me.lblMac.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.ToolTip1.SetToolTip(Me.lblMac, "Número de licencia Jalsanix")
