@@ -4,6 +4,7 @@
 ' SQLite (Microsoft.Data.Sqlite): one database file per catalog in the data folder, created from
 ' <schema folder>/<catalog>.sql when the file is absent. Results go back with their column names and
 ' types (bigint, float, nvarchar), row counts, and an ERROR token when a statement fails.
+' It listens on 127.0.0.1 and on this machine's own addresses.
 ' Start: dotnet run --project stubs/SqlServer -- --data <data folder> --schema sql [--port 1433]
 Imports System.IO
 Imports System.Net
@@ -29,9 +30,20 @@ Public Class TdsServidor
             End Select
         Next
         Directory.CreateDirectory(strDatos)
-        Dim escucha As New TcpListener(IPAddress.Loopback, intPuerto)
-        escucha.Start()
-        Console.WriteLine("SQL Server stand-in listening on 127.0.0.1:" & intPuerto)
+        ' 127.0.0.1 and this machine's own addresses, so that its name reaches the server too.
+        Dim direcciones = Dns.GetHostAddresses(Dns.GetHostName()).Where(Function(d) d.AddressFamily = AddressFamily.InterNetwork).Append(IPAddress.Loopback).Distinct().ToList()
+        Dim hilos As New List(Of Thread)
+        For Each direccion As IPAddress In direcciones
+            Dim escucha As New TcpListener(direccion, intPuerto)
+            escucha.Start()
+            Console.WriteLine("SQL Server stand-in listening on " & direccion.ToString() & ":" & intPuerto)
+            hilos.Add(New Thread(Sub() Aceptar(escucha)))
+            hilos.Last().Start()
+        Next
+        hilos.ForEach(Sub(h) h.Join())
+    End Sub
+
+    Private Shared Sub Aceptar(ByVal escucha As TcpListener)
         Do
             Dim cliente As TcpClient = escucha.AcceptTcpClient()
             Dim hilo As New Thread(Sub() Atender(cliente))
