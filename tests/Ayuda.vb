@@ -62,6 +62,17 @@ Friend Module Ayuda
         Next
     End Sub
 
+    ''' <summary>Los títulos de los diálogos que abre la acción, cerrándolos.</summary>
+    Friend Function Titulos_de_dialogos(ByVal accion As Action) As String()
+        Dim titulos As New List(Of String)
+        AlDialogo = Sub(dlg)
+                        titulos.Add(dlg.Text)
+                        dlg.Close()
+                    End Sub
+        accion()
+        Return titulos.ToArray()
+    End Function
+
     ''' <summary>Falla si ningún mensaje mostrado contiene el texto.</summary>
     Friend Sub Vio(ByVal strTexto As String)
         Assert.True(Mensajes.Any(Function(m) m.Contains(strTexto)), "Mensajes: " & String.Join(" | ", Mensajes))

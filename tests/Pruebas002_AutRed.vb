@@ -97,13 +97,7 @@ Public Class Pruebas002_AutRed
     <Fact>
     Public Sub Info_abre_su_ventana()
         Dim frm = Arrancar("010010", "7", "secreto")
-        Dim strTitulo As String = ""
-        AlDialogo = Sub(dlg)
-                        strTitulo = dlg.Text
-                        dlg.Close()
-                    End Sub
-        Pulsar(frm.tbaPrincipal, 2)
-        Assert.Equal("Información de los tipos de conexión", strTitulo)
+        Assert.Equal({"Información de los tipos de conexión"}, Titulos_de_dialogos(Sub() Pulsar(frm.tbaPrincipal, 2)))
         frm.Close()
     End Sub
 

@@ -97,13 +97,7 @@ Public Class Pruebas007_NomSvr
     <Fact>
     Public Sub Info_abre_su_ventana()
         Dim frm = Arrancar()
-        Dim strTitulo As String = ""
-        AlDialogo = Sub(dlg)
-                        strTitulo = dlg.Text
-                        dlg.Close()
-                    End Sub
-        Pulsar(frm.tbaPrincipal, 2)
-        Assert.Equal("Información de los tipos de conexión", strTitulo)
+        Assert.Equal({"Información de los tipos de conexión"}, Titulos_de_dialogos(Sub() Pulsar(frm.tbaPrincipal, 2)))
         frm.Close()
     End Sub
 

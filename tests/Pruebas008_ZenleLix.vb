@@ -76,14 +76,10 @@ Public Class Pruebas008_ZenleLix
     Public Sub Local_abre_ServLoc_e_Info_su_ventana()
         Dim frm = Arrancar()
         Directory.CreateDirectory(Archivo("WinLic"))
-        Dim titulos As New List(Of String)
-        AlDialogo = Sub(dlg)
-                        titulos.Add(dlg.Text)
-                        dlg.Close()
-                    End Sub
-        frm.cmLoc.PerformClick()
-        Pulsar(frm.tbaPrincipal, 2)
-        Assert.Equal({"Servidor LOCAL", "Información de los tipos de conexión"}, titulos.ToArray())
+        Assert.Equal({"Servidor LOCAL", "Información de los tipos de conexión"}, Titulos_de_dialogos(Sub()
+                                                                                                        frm.cmLoc.PerformClick()
+                                                                                                        Pulsar(frm.tbaPrincipal, 2)
+                                                                                                    End Sub))
         frm.Close()
     End Sub
 
