@@ -64,15 +64,19 @@ Public Class Pruebas002_AutRed
     End Sub
 
     <Fact>
-    Public Sub Red_graba_el_servidor_autorizado_y_lo_borra()
-        Dim frm = Arrancar("010110", "7", "secreto")
+    Public Sub Red_tras_guardar_Local_valida_en_red_graba_y_borra()
+        Dim frm = Arrancar("010010", "7", "secreto")
         AlDialogo = Sub(dlg)
                         Dim red = DirectCast(dlg, AutRed.Red)
+                        red.txtRed.Text = "nadie.invalid"
+                        Pulsar(red.tbaPrincipal, 2)
                         red.txtRed.Text = "127.0.0.1"
                         Pulsar(red.tbaPrincipal, 2)
                         red.Close()
                     End Sub
         frm.cmRed.PerformClick()
+        Vio("nadie.invalid  " & vbCr & "   NO AUTORIZADO")
+        Assert.False(File.Exists(Archivo("SierraDocs/Red/nadie.invalid")))
         Vio("127.0.0.1  " & vbCr & "   AUTORIZADO")
         Assert.True(File.Exists(Archivo("SierraDocs/Red/127.0.0.1")))
         Assert.Contains("127.0.0.1", frm.cmbRed.Items.Cast(Of String))
@@ -91,6 +95,8 @@ Public Class Pruebas002_AutRed
         frm.cmbRed.SelectedItem = "localhost"
         Pulsar(frm.tbaPrincipal, 4)
         Vio("localhost  " & vbCr & "   AUTORIZADO")
+        Dim strLinea As String = New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0))
+        Assert.Equal("localhost".PadRight(50) & "010110", strLinea.Substring(0, 50) & strLinea.Substring(58, 6))
         frm.Close()
     End Sub
 

@@ -95,6 +95,30 @@ Public Class Pruebas007_NomSvr
     End Sub
 
     <Fact>
+    Public Sub Erp_autoriza_el_combo_lo_lista_y_borra()
+        Dim frm = Arrancar()
+        AlDialogo = Sub(dlg)
+                        Dim erp = DirectCast(dlg, NomSvr.Erp)
+                        erp.txtErp.Text = "localhost"
+                        Pulsar(erp.tbaPrincipal, 2)
+                        erp.Close()
+                    End Sub
+        frm.cmErp.PerformClick()
+        Assert.True(File.Exists(Archivo("SierraDocs/Erp/localhost")))
+        Assert.Contains("localhost", frm.cmbErp.Items.Cast(Of String))
+        AlDialogo = Sub(dlg)
+                        Dim erp = DirectCast(dlg, NomSvr.Erp)
+                        erp.txtErp.Text = "localhost"
+                        Pulsar(erp.tbaPrincipal, 4)
+                        erp.Close()
+                    End Sub
+        frm.cmErp.PerformClick()
+        Vio("localhost  " & vbCr & "BORRADO")
+        Assert.False(File.Exists(Archivo("SierraDocs/Erp/localhost")))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Info_abre_su_ventana()
         Dim frm = Arrancar()
         Assert.Equal({"Información de los tipos de conexión"}, Titulos_de_dialogos(Sub() Pulsar(frm.tbaPrincipal, 2)))

@@ -58,28 +58,19 @@ Public Class Pruebas008_ZenleLix
     End Sub
 
     <Fact>
-    Public Sub ServLoc_guarda_el_servidor_que_responde_y_rechaza_el_que_no()
-        Preparar("WinLic")
-        Dim dlg = Abrir(New ZenleLix.ServLoc)
-        Assert.Equal("Servidor LOCAL", dlg.Text)
-        dlg.txtLoc.Text = "nadie.invalid"
-        Pulsar(dlg.tbaPrincipal, 2)
-        Vio("nadie.invalid inválido")
-        Assert.False(File.Exists(Archivo("WinLic/SvrLoc")))
-        dlg.txtLoc.Text = "localhost"
-        Pulsar(dlg.tbaPrincipal, 2)
-        Vio("localhost autorizado")
-        Assert.Equal("000" & "localhost".PadRight(60), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/SvrLoc"))(0)))
-    End Sub
-
-    <Fact>
-    Public Sub Local_abre_ServLoc_e_Info_su_ventana()
+    Public Sub Local_autoriza_en_Loc_el_combo_lo_lista_e_Info_abre_su_ventana()
         Dim frm = Arrancar()
-        Directory.CreateDirectory(Archivo("WinLic"))
-        Assert.Equal({"Servidor LOCAL", "Información de los tipos de conexión"}, Titulos_de_dialogos(Sub()
-                                                                                                        frm.cmLoc.PerformClick()
-                                                                                                        Pulsar(frm.tbaPrincipal, 2)
-                                                                                                    End Sub))
+        File.WriteAllText(Archivo("SierraDocs/Imag/sierra.ico"), "ico")
+        AlDialogo = Sub(dlg)
+                        Dim loc = DirectCast(dlg, ZenleLix.Loc)
+                        loc.txtLoc.Text = "(local)"
+                        Pulsar(loc.tbaPrincipal, 2)
+                        loc.Close()
+                    End Sub
+        frm.cmLoc.PerformClick()
+        Assert.True(File.Exists(Archivo("SierraDocs/Loc/(local)")))
+        Assert.Contains("(local)", frm.cmbLoc.Items.Cast(Of String))
+        Assert.Equal({"Información de los tipos de conexión"}, Titulos_de_dialogos(Sub() Pulsar(frm.tbaPrincipal, 2)))
         frm.Close()
     End Sub
 

@@ -105,7 +105,7 @@ Public Class Erp
     End Sub
 
     Private Function Ruta_ServidorErp(ByVal strNombre As String) As String
-        Dim strBase As String = System.IO.Path.GetFullPath(strPathSierraDocsErp).TrimEnd("\"c) & "\"
+        Dim strBase As String = System.IO.Path.GetFullPath(strPathSierraDocsErp).TrimEnd(System.IO.Path.DirectorySeparatorChar) & System.IO.Path.DirectorySeparatorChar
         Dim strRuta As String = System.IO.Path.GetFullPath(strBase & strNombre)
         If Not strRuta.StartsWith(strBase, StringComparison.OrdinalIgnoreCase) Then
             Throw New ArgumentException("Nombre del servidor ERP no válido")

@@ -47,7 +47,7 @@ Public Class Form1
     Dim intK As Integer
     ''' <summary>
     ''' Every path here uses the drive of the working directory at construction time, e.g. "C:"
-    ''' gives "C:\JalsanixDocs". A UNC working directory yields "\\" as the prefix.
+    ''' gives "C:\SierraDocs". A UNC working directory yields "\\" as the prefix.
     ''' </summary>
     Dim strPathJalsanixDocs As String = Mid(CurDir(), 1, 2) + "\SierraDocs"
     Dim strPathJalsanixDocsLoc As String = Mid(CurDir(), 1, 2) + "\SierraDocs\Loc"
@@ -102,7 +102,7 @@ Public Class Form1
     '<Llenar el formulario Form1 con sus valores>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' When jalsanix.txt exists the single-instance check is skipped. The count includes this
+        ' When sierra.txt exists the single-instance check is skipped. The count includes this
         ' process, so more than 1 means another copy is running.
         If Not File.Exists(strPathJalsanixDocs + "\sierra.txt") Then
             If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then

@@ -340,7 +340,7 @@ Public Class Form1
     End Sub
     Private Sub cmLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmLoc.Click
 
-        Dim frm As ServLoc = New ServLoc
+        Dim frm As Loc = New Loc
         frm.ShowDialog()
 
         'borrar el combo antes de recargarlo

@@ -20,7 +20,7 @@ Partial Public Class ServLoc
     Dim intK As Integer
     Dim strSvrLoc As String = "SvrLoc"
     Dim RegPrm As Parametro
-    Dim strRegLic As String = "0"
+    Dim strRegLic As String
     Dim strNomSvrLoc As String
     ''' <summary>
     ''' Keeps only the drive of the start directory, so "C:\App" gives "C:\WinLic\".
