@@ -103,6 +103,24 @@ Public Class Pruebas001_AutKey
     End Sub
 
     <Fact>
+    Public Sub Filtro_sin_licencias_deja_la_lista_vacia_y_el_siguiente_vuelve_a_listar()
+        Preparar()
+        Cargar_licencias()
+        Dim frm = Abrir(New AutKey.frmAut_ConsultarLicencias)
+        frm.txtZon.Text = "XYZ"
+        Assert.Empty(Licencias(frm))
+        Assert.False(frm.grdLicencias.CanFocus)
+        Llamar(frm, "grdLicencias_Click", frm.grdLicencias, EventArgs.Empty)
+        Llamar(frm, "grdLicencias_DoubleClick", frm.grdLicencias, EventArgs.Empty)
+        Assert.True(frm.Visible)
+        frm.txtZon.Text = "NOR"
+        Assert.Equal({"000001", "000002"}, Licencias(frm))
+        Assert.Equal("2", frm.lblTot.Text)
+        Assert.True(frm.grdLicencias.CanFocus)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Calcular_saldos_da_el_saldo_vencido_de_cada_cliente()
         Preparar()
         Cargar_licencias()

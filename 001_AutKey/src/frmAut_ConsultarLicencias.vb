@@ -62,19 +62,19 @@ Public Class frmAut_ConsultarLicencias
 	End Sub
 	Private Sub grdLicencias_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLicencias.Click
 		' Highlights the whole current row.
-		If grdLicencias.CurrentRowIndex <> -1 Then
+		If davLicencias.Count > 0 Then
             grdLicencias.Select(grdLicencias.CurrentRowIndex)
         End If
 	End Sub
 	Private Sub grdLicencias_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLicencias.DoubleClick
 		' Picks the licence for the calling screen and closes.
-		If grdLicencias.CurrentRowIndex <> -1 Then
+		If davLicencias.Count > 0 Then
 			Asigna_campos()
             Close()
         End If
 	End Sub
 	Private Sub grdLicencias_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLicencias.CurrentCellChanged
-		If grdLicencias.CurrentRowIndex <> -1 Then
+		If davLicencias.Count > 0 Then
             grdLicencias.Select(grdLicencias.CurrentRowIndex)
         End If
 	End Sub
@@ -166,8 +166,13 @@ Public Class frmAut_ConsultarLicencias
 	End Sub
 	Private Sub Procesa_grid()
 		Ejecuta_Proceso()
+		' Rebound, as mono's DataGrid keeps no rows once its list has been empty.
+		grdLicencias.DataSource = Nothing
 		grdLicencias.DataSource = davLicencias
-		If grdLicencias.CurrentRowIndex <> -1 Then
+		' Rows, not CurrentRowIndex: mono's DataGrid gives row 0 for an empty list, and fails when
+		' an empty grid takes the focus, so an empty grid is disabled.
+		grdLicencias.Enabled = davLicencias.Count > 0
+		If davLicencias.Count > 0 Then
             grdLicencias.Select(0)
         End If
 	End Sub
@@ -263,7 +268,7 @@ Public Class frmAut_ConsultarLicencias
             If dasLicencias IsNot Nothing Then
                 grdLicencias.DataSource = dasLicencias.Tables("AutLicencias")
                 davLicencias = dasLicencias.Tables("AutLicencias").DefaultView
-                If grdLicencias.CurrentRowIndex <> -1 Then
+                If davLicencias.Count > 0 Then
                     grdLicencias.Select(0)
                 End If
             End If

@@ -12,7 +12,7 @@ Public Class frmAut_ImpReportes
     Friend WithEvents btnImprimir As New Button
     Private intRenglon As Integer
     Private strColumnas() As String = {"aLic", "aNof", "aZon", "aGpo", "aDia", "aSal"}
-    Private intAncho() As Integer = {70, 330, 60, 60, 50, 90}
+    Private intAncho() As Integer = {40, 210, 55, 35, 35, 65}
 
     Public Sub New()
         MyBase.New()
@@ -31,6 +31,8 @@ Public Class frmAut_ImpReportes
     End Sub
 
     Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImprimir.Click
+        ' The preview left its own controller on the document: print to the printer instead.
+        docReporte.PrintController = New StandardPrintController
         docReporte.Print()
     End Sub
 
@@ -39,24 +41,28 @@ Public Class frmAut_ImpReportes
     End Sub
 
     Private Sub docReporte_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles docReporte.PrintPage
+        ' In points, the margins turned from hundredths of an inch: mono's printer places text given
+        ' in hundredths of an inch as if they were points, past the right margin.
+        e.Graphics.PageUnit = GraphicsUnit.Point
         Dim fntTexto As New Font("Arial", 8)
-        Dim sngY As Single = e.MarginBounds.Top
+        Dim sngIzq As Single = e.MarginBounds.Left * 0.72F
+        Dim sngY As Single = e.MarginBounds.Top * 0.72F
         Dim sngX As Single
-        e.Graphics.DrawString("Reporte de licencias   Periodo: " & modPer, New Font("Arial", 11, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, sngY)
-        sngY += 30
-        sngX = e.MarginBounds.Left
+        e.Graphics.DrawString("Reporte de licencias   Periodo: " & modPer, New Font("Arial", 11, FontStyle.Bold), Brushes.Black, sngIzq, sngY)
+        sngY += 22
+        sngX = sngIzq
         For intI As Integer = 0 To strColumnas.Length - 1
             e.Graphics.DrawString(strColumnas(intI), fntTexto, Brushes.Black, sngX, sngY)
             sngX += intAncho(intI)
         Next
-        sngY += 20
-        Do While intRenglon < modDataView.Count AndAlso sngY < e.MarginBounds.Bottom
-            sngX = e.MarginBounds.Left
+        sngY += 14
+        Do While intRenglon < modDataView.Count AndAlso sngY < e.MarginBounds.Bottom * 0.72F
+            sngX = sngIzq
             For intI As Integer = 0 To strColumnas.Length - 1
                 e.Graphics.DrawString(modDataView(intRenglon)(strColumnas(intI)).ToString, fntTexto, Brushes.Black, sngX, sngY)
                 sngX += intAncho(intI)
             Next
-            sngY += 16
+            sngY += 12
             intRenglon += 1
         Loop
         e.HasMorePages = intRenglon < modDataView.Count
