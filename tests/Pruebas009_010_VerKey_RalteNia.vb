@@ -8,9 +8,11 @@ Public Class Pruebas009_010_VerKey_RalteNia
         Dim claves As New List(Of String)
         AlDialogo = Sub(dlg)
                         If TypeOf dlg Is VerKey.frmSS_AutorizarEmpresa Then
-                            alegir(DirectCast(dlg, VerKey.frmSS_AutorizarEmpresa))
+                            alegir?.Invoke(DirectCast(dlg, VerKey.frmSS_AutorizarEmpresa))
                         Else
-                            claves.Add(dlg.GetType().Name & ": " & dlg.Controls.Find("lblAutorizacion", True)(0).Text)
+                            Dim lbl As Control = dlg.Controls.Find("lblAutorizacion", True)(0)
+                            ' Mono draws no text in a label whose line does not fit its height.
+                            claves.Add(dlg.GetType().Name & ": " & lbl.Text & If(TextRenderer.MeasureText(lbl.Text, lbl.Font).Height > lbl.Height, " (no cabe)", ""))
                             dlg.Close()
                         End If
                     End Sub
@@ -19,14 +21,12 @@ Public Class Pruebas009_010_VerKey_RalteNia
     End Function
 
     <Fact>
-    Public Sub VerKey_sin_empresas_avisa_y_cierra()
-        Preparar()
-        Sql("BDSeg", "DELETE FROM SegLicencias")
-        VerKey.Module1.modstrCnnBDSEG = "Data Source=localhost;User ID=sa;Password=x;Initial Catalog=BDSeg"
-        Dim frm = Abrir(New VerKey.frmSS_AutorizarEmpresa)
+    Public Sub VerKey_sin_empresas_avisa_y_termina()
+        Dim claves = Arrancar_VerKey("", Nothing)
         Vio("No hay empresas dadas de alta en el sistema")
         Assert.True(VerKey.Module1.modError)
-        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+        Assert.Empty(claves)
+        Assert.DoesNotContain(Mensajes, Function(m) m.Contains("Excepción"))
     End Sub
 
     <Fact>

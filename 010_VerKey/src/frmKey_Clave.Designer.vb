@@ -31,7 +31,7 @@ Partial Class frmKey_Clave
         Me.GroupBox1.Controls.Add(Me.lblAutorizacion)
         Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(328, 80)
+        Me.GroupBox1.Size = New System.Drawing.Size(328, 84)
         Me.GroupBox1.TabIndex = 1
         Me.GroupBox1.TabStop = False
         '
@@ -41,14 +41,14 @@ Partial Class frmKey_Clave
         Me.lblAutorizacion.ForeColor = System.Drawing.Color.Red
         Me.lblAutorizacion.Location = New System.Drawing.Point(8, 16)
         Me.lblAutorizacion.Name = "lblAutorizacion"
-        Me.lblAutorizacion.Size = New System.Drawing.Size(312, 56)
+        Me.lblAutorizacion.Size = New System.Drawing.Size(312, 60)
         Me.lblAutorizacion.TabIndex = 0
         Me.lblAutorizacion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'frmKey_Clave
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(342, 94)
+        Me.ClientSize = New System.Drawing.Size(342, 98)
         Me.Controls.Add(Me.GroupBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.MaximizeBox = False

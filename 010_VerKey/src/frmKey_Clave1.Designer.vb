@@ -38,7 +38,7 @@ Partial Class frmKey_Clave1
         Me.GroupBox1.Controls.Add(Me.lblAutorizacion)
         Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(328, 80)
+        Me.GroupBox1.Size = New System.Drawing.Size(328, 84)
         Me.GroupBox1.TabIndex = 2
         Me.GroupBox1.TabStop = False
         '
@@ -48,14 +48,14 @@ Partial Class frmKey_Clave1
         Me.lblAutorizacion.ForeColor = System.Drawing.Color.Red
         Me.lblAutorizacion.Location = New System.Drawing.Point(8, 16)
         Me.lblAutorizacion.Name = "lblAutorizacion"
-        Me.lblAutorizacion.Size = New System.Drawing.Size(312, 56)
+        Me.lblAutorizacion.Size = New System.Drawing.Size(312, 60)
         Me.lblAutorizacion.TabIndex = 0
         Me.lblAutorizacion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'PictureBox1
         '
         Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
-        Me.PictureBox1.Location = New System.Drawing.Point(32, 120)
+        Me.PictureBox1.Location = New System.Drawing.Point(32, 124)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(280, 112)
         Me.PictureBox1.TabIndex = 3
@@ -64,7 +64,7 @@ Partial Class frmKey_Clave1
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(26, 96)
+        Me.Label1.Location = New System.Drawing.Point(26, 100)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(306, 16)
         Me.Label1.TabIndex = 4
@@ -73,7 +73,7 @@ Partial Class frmKey_Clave1
         'frmKey_Clave1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(344, 244)
+        Me.ClientSize = New System.Drawing.Size(344, 248)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.GroupBox1)

@@ -43,6 +43,8 @@ Public Class frmSS_AutorizarEmpresa
             intMensaje = 3
             Call Exhibe_mensaje()
             modError = True
+            ' Disabled so that the closing dialog gives the empty grid no focus (mono's DataGrid fails).
+            grdLicencias.Enabled = False
             Me.Close()
             Exit Sub
         ElseIf davLicencias.Count = 1 Then
