@@ -27,6 +27,16 @@ Public Class Pruebas008_ZenleLix
     End Sub
 
     <Fact>
+    Public Sub Arranque_sin_licencias_deja_la_lista_vacia()
+        Preparar("SierraDocs", "SierraLics", "pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
+        File.WriteAllText(Archivo("SierraDocs/sierra.txt"), "")
+        Dim frm = Abrir(New ZenleLix.Form1)
+        Assert.Empty(frm.cmbLic.Items)
+        Assert.True(frm.Visible)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Elegir_licencia_la_instala_y_reescribe_LicSvr()
         Dim frm = Arrancar()
         Dim intI As Integer = frm.cmbLic.Items.Cast(Of String).ToList().FindIndex(Function(s) s.StartsWith("000456"))

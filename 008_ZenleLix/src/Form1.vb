@@ -241,8 +241,11 @@ Public Class Form1
         'Carga licencias en el combo 
         Proceso_CargarLicencias()
 
-        'setear licencia
-        cmbLic.SelectedIndex = intRegLic
+        'setear licencia (with no licence the list stays empty, as in Proceso_CargarLicencias)
+        Try
+            cmbLic.SelectedIndex = intRegLic
+        Catch ex As Exception
+        End Try
 
         cmbLic.Focus()
 
