@@ -1,5 +1,10 @@
 Public Class Pruebas007_NomSvr
 
+    ''' <summary>Fija la unidad (/v) antes de que el método de prueba toque Module1, cuyas rutas salen de CurDir.</summary>
+    Public Sub New()
+        Preparar()
+    End Sub
+
     Private Function Arrancar() As NomSvr.Form1
         Preparar("SierraDocs/Imag", "SierraDocs/Red", "SierraLics", "WinLic", "pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
         File.WriteAllText(Archivo("SierraDocs/sierra.txt"), "")

@@ -1,5 +1,10 @@
 Public Class Pruebas008_ZenleLix
 
+    ''' <summary>Fija la unidad (/v) antes de que el método de prueba toque Module1, cuyas rutas salen de CurDir.</summary>
+    Public Sub New()
+        Preparar()
+    End Sub
+
     Private Function Arrancar() As ZenleLix.Form1
         Preparar("SierraDocs/Imag", "SierraDocs/Red", "SierraLics", "pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
         File.WriteAllText(Archivo("SierraDocs/sierra.txt"), "")

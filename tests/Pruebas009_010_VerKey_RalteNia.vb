@@ -1,5 +1,10 @@
 Public Class Pruebas009_010_VerKey_RalteNia
 
+    ''' <summary>Fija la unidad (/v) antes de que el método de prueba toque Module1, cuyas rutas salen de CurDir.</summary>
+    Public Sub New()
+        Preparar()
+    End Sub
+
     ''' <summary>Corre el arranque de VerKey con las empresas dadas; anota los mensajes de los diálogos de clave.</summary>
     Private Function Arrancar_VerKey(ByVal strEmpresas As String, ByVal alegir As Action(Of VerKey.frmSS_AutorizarEmpresa)) As List(Of String)
         Preparar()
