@@ -117,7 +117,10 @@ Public Class Pruebas001_AutKey
         Assert.Equal({"000001", "000002"}, Licencias(frm))
         Assert.Equal("2", frm.lblTot.Text)
         Assert.True(frm.grdLicencias.CanFocus)
-        frm.Close()
+        Dim dav = DirectCast(Campo(frm, "davLicencias"), DataView)
+        frm.grdLicencias.CurrentRowIndex = If(CStr(dav(0)("aLic")) = "000002", 0, 1)
+        Llamar(frm, "grdLicencias_DoubleClick", frm.grdLicencias, EventArgs.Empty)
+        Assert.Equal("000002222222", AutKey.Module1.modClaveLicencia)
     End Sub
 
     <Fact>

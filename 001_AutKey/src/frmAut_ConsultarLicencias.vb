@@ -166,13 +166,13 @@ Public Class frmAut_ConsultarLicencias
 	End Sub
 	Private Sub Procesa_grid()
 		Ejecuta_Proceso()
-		' Rebound, as mono's DataGrid keeps no rows once its list has been empty.
+		' Rows, not CurrentRowIndex: mono's DataGrid gives row 0 for an empty list, fails when an
+		' empty grid takes the focus, and no longer moves its current row once bound to an empty
+		' list, so an empty list is never bound and the empty grid is disabled.
 		grdLicencias.DataSource = Nothing
-		grdLicencias.DataSource = davLicencias
-		' Rows, not CurrentRowIndex: mono's DataGrid gives row 0 for an empty list, and fails when
-		' an empty grid takes the focus, so an empty grid is disabled.
 		grdLicencias.Enabled = davLicencias.Count > 0
 		If davLicencias.Count > 0 Then
+			grdLicencias.DataSource = davLicencias
             grdLicencias.Select(0)
         End If
 	End Sub
