@@ -51,11 +51,15 @@ Public Class Pruebas001_AutKey
     Public Sub Acceso_con_clave_mala_la_borra_y_usuario_no_numerico_se_marca()
         Preparar()
         AutKey.Module1.modstrCnnBDSEG = Cnn & "BDSeg"
-        Sql("BDSeg", "DELETE FROM SegUsuarios; INSERT INTO SegUsuarios VALUES ('7', '1', 'Ana', 'Admin', 'secreto', '1', '111')")
+        Sql("BDSeg", "DELETE FROM SegUsuarios; INSERT INTO SegUsuarios VALUES ('7', '1', 'Ana', 'Admin', 'secreto', '1', '111'), ('8', '1', 'Beto', 'Aux', NULL, '1', '111')")
         Dim acceso = Abrir(New AutKey.frmSeg_Acceso)
         acceso.cintClaveUsuario.Text = "x7"
         acceso.btnAceptar.PerformClick()
         Assert.Equal("Sólo números", acceso.ErrorProv.GetError(acceso.cintClaveUsuario))
+        acceso.cintClaveUsuario.Text = "8"
+        acceso.btnAceptar.PerformClick()
+        Vio("Error al leer registro")
+        Assert.False(AutKey.Module1.modPassword)
         acceso.cintClaveUsuario.Text = "7"
         acceso.cstrPassword.Text = "mala"
         acceso.btnAceptar.PerformClick()
@@ -90,6 +94,10 @@ Public Class Pruebas001_AutKey
         Assert.Equal({"000001"}, Licencias(frm))
         Pulsar(frm.tbaPrincipal, 6)
         frm.cmbSignoS.SelectedItem = ">="
+        frm.txtSal.Text = "abc"
+        Llamar(frm, "txtSal_KeyDown", frm.txtSal, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("0.00", frm.txtSal.Text)
+        Assert.Equal(4, Licencias(frm).Length)
         frm.txtSal.Text = "100"
         Llamar(frm, "txtSal_KeyDown", frm.txtSal, New KeyEventArgs(Keys.Enter))
         Assert.Equal({"000003"}, Licencias(frm))
@@ -137,7 +145,9 @@ Public Class Pruebas001_AutKey
             "('00034', 1500, 0, '" & strAyer & "', '" & strAyer & "'), ('00034', 0, 1800, '', '" & strHoy & "')," &
             "('00056', 5000, 0, '" & strAyer & "', '" & strAyer & "'), ('00078', 700, 0, '" & strAyer & "', '" & strAyer & "')")
         Dim frm = Abrir(New AutKey.frmAut_ConsultarLicencias)
+        frm.txtZon.Text = "SUR"
         Pulsar(frm.tbaPrincipal, 8)
+        frm.txtZon.Text = ""
         Dim dav = DirectCast(Campo(frm, "davLicencias"), DataView)
         Dim saldos = dav.Cast(Of DataRowView).ToDictionary(Function(r) CStr(r("aLic")), Function(r) CDec(r("aSal")))
         Assert.Equal(1100D, saldos("000001"))

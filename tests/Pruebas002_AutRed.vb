@@ -28,7 +28,8 @@ Public Class Pruebas002_AutRed
         Assert.Equal(Pruebas003_004_LicenciaPc.LicenciasEsperadas()(0), frm.sbaPrincipal.Panels(1).Text)
         Assert.Equal({"(local)"}, frm.cmbLoc.Items.Cast(Of String).ToArray())
         Assert.Equal({"localhost"}, frm.cmbRed.Items.Cast(Of String).ToArray())
-        frm.radLoc.Checked = True
+        Assert.True(frm.radLoc.Checked)
+        Assert.True(frm.cmbLoc.Enabled)
         Pulsar(frm.tbaPrincipal, 4)
         Vio("(local)  " & vbCr & "   AUTORIZADO")
         Assert.StartsWith("(local)".PadRight(50), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
@@ -66,6 +67,7 @@ Public Class Pruebas002_AutRed
     <Fact>
     Public Sub Red_tras_guardar_Local_valida_en_red_graba_y_borra()
         Dim frm = Arrancar("010010", "7", "secreto")
+        frm.radRed.Checked = True
         AlDialogo = Sub(dlg)
                         Dim red = DirectCast(dlg, AutRed.Red)
                         red.txtRed.Text = "nadie.invalid"

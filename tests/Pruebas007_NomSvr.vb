@@ -75,10 +75,15 @@ Public Class Pruebas007_NomSvr
         AlDialogo = Sub(dlg)
                         Dim loc = DirectCast(dlg, NomSvr.Loc)
                         loc.txtLoc.Text = "(local)"
+                        File.Move(Archivo("SierraDocs/Imag/sierra.ico"), Archivo("sierra.ico"))
+                        Pulsar(loc.tbaPrincipal, 2)
+                        File.Move(Archivo("sierra.ico"), Archivo("SierraDocs/Imag/sierra.ico"))
                         Pulsar(loc.tbaPrincipal, 2)
                         loc.Close()
                     End Sub
         frm.cmLoc.PerformClick()
+        Assert.Equal(1, Mensajes.Where(Function(m) m.Contains("(local)  " & vbCr & "   NO AUTORIZADO")).Count)
+        Assert.Equal(1, Mensajes.Where(Function(m) m.Contains("(local)  " & vbCr & "   AUTORIZADO")).Count)
         Assert.True(File.Exists(Archivo("SierraDocs/Loc/(local)")))
         Assert.Contains("(local)", frm.cmbLoc.Items.Cast(Of String))
         AlDialogo = Sub(dlg)
@@ -105,10 +110,14 @@ Public Class Pruebas007_NomSvr
         AlDialogo = Sub(dlg)
                         Dim erp = DirectCast(dlg, NomSvr.Erp)
                         erp.txtErp.Text = "localhost"
+                        File.Move(Archivo("SierraDocs/Imag/sierra.ico"), Archivo("sierra.ico"))
+                        Pulsar(erp.tbaPrincipal, 2)
+                        File.Move(Archivo("sierra.ico"), Archivo("SierraDocs/Imag/sierra.ico"))
                         Pulsar(erp.tbaPrincipal, 2)
                         erp.Close()
                     End Sub
         frm.cmErp.PerformClick()
+        Vio("ERP localhost  " & vbCr & "   NO AUTORIZADO")
         Assert.True(File.Exists(Archivo("SierraDocs/Erp/localhost")))
         Assert.Contains("localhost", frm.cmbErp.Items.Cast(Of String))
         AlDialogo = Sub(dlg)
@@ -120,6 +129,28 @@ Public Class Pruebas007_NomSvr
         frm.cmErp.PerformClick()
         Vio("localhost  " & vbCr & "BORRADO")
         Assert.False(File.Exists(Archivo("SierraDocs/Erp/localhost")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Red_autoriza_solo_con_su_marca_y_borra_solo_el_nombre_dado()
+        Dim frm = Arrancar()
+        Dim red As NomSvr.Red = Abrir(New NomSvr.Red)
+        red.txtRed.Text = "127.0.0.1"
+        File.Delete(Archivo("SierraDocs/Imag/sierra.ico"))
+        Pulsar(red.tbaPrincipal, 2)
+        Vio("127.0.0.1  " & vbCr & "   NO AUTORIZADO")
+        Assert.False(NomSvr.Module1.modAlta)
+        Assert.False(File.Exists(Archivo("SierraDocs/Red/127.0.0.1")))
+        red.txtRed.Text = "*"
+        Pulsar(red.tbaPrincipal, 4)
+        Vio("*  " & vbCr & "NO EXISTE")
+        Assert.True(File.Exists(Archivo("SierraDocs/Red/localhost")))
+        red.txtRed.Text = "nadie.invalid"
+        Pulsar(red.tbaPrincipal, 4)
+        Vio("nadie.invalid  " & vbCr & "BORRADO")
+        Assert.Equal({"localhost"}, Directory.GetFiles(Archivo("SierraDocs/Red")).Select(Function(f) Path.GetFileName(f)))
+        red.Close()
         frm.Close()
     End Sub
 

@@ -35,6 +35,7 @@ Public Class Pruebas008_ZenleLix
     Public Sub Arranque_sin_licencias_deja_la_lista_vacia()
         Preparar("SierraDocs", "SierraLics", "pf/Utilerias Sierra/Utilerias de Base de Datos SQL")
         File.WriteAllText(Archivo("SierraDocs/sierra.txt"), "")
+        File.WriteAllText(Archivo("SierraDocs/SqlServer.txt"), "")
         Dim frm = Abrir(New ZenleLix.Form1)
         Assert.Empty(frm.cmbLic.Items)
         Assert.True(frm.Visible)
@@ -44,6 +45,7 @@ Public Class Pruebas008_ZenleLix
     <Fact>
     Public Sub Elegir_licencia_la_instala_y_reescribe_LicSvr()
         Dim frm = Arrancar()
+        Guardar_servidor("localhost", "010110", "010010")
         Dim intI As Integer = frm.cmbLic.Items.Cast(Of String).ToList().FindIndex(Function(s) s.StartsWith("000456"))
         frm.cmbLic.SelectedIndex = intI
         ' Detrás de la lectura de la llave (Leer_ConexionAut), que dejaría sus modos permitidos:
@@ -54,8 +56,10 @@ Public Class Pruebas008_ZenleLix
         Llamar(frm, "Exhibe_modSvrSql")
         Llamar(frm, "Autorizar_Cnx")
         Assert.Equal("llave dos", File.ReadAllText(Archivo("WinLic/SS000000.key")))
-        Assert.Equal("localhost".PadRight(50) & Space(8) & "010010" & "010110", New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
+        Assert.Equal("localhost".PadRight(50) & Space(8) & "010110" & "010110", New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
         Assert.True(frm.radRed.Enabled)
+        Assert.True(frm.radRed.Checked)
+        Assert.Equal("localhost", frm.cmbRed.Text)
         frm.Close()
     End Sub
 
@@ -70,6 +74,21 @@ Public Class Pruebas008_ZenleLix
         Vio("Servidor: localhost  " & vbCr & "AUTORIZADO")
         Assert.True(frm.IsDisposed OrElse Not frm.Visible)
         Assert.StartsWith("localhost".PadRight(50), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ServLoc_sin_WinLic_abre_y_no_da_por_grabado_lo_que_no_grabo()
+        Preparar()
+        Dim frm = Abrir(New ZenleLix.ServLoc)
+        Vio("Ejecute Licencia Pc en Servidor")
+        Directory.CreateDirectory(Archivo("WinLic"))
+        frm.txtLoc.Text = "localhost"
+        Pulsar(frm.tbaPrincipal, 2)
+        Assert.DoesNotContain(Mensajes, Function(m) m.StartsWith("Autorizado..."))
+        Assert.True(frm.Visible)
+        Assert.True(ZenleLix.Module1.modErr)
+        Assert.False(File.Exists(Archivo("WinLic/SvrLoc")))
+        frm.Close()
     End Sub
 
     <Fact>

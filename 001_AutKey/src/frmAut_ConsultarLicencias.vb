@@ -143,7 +143,9 @@ Public Class frmAut_ConsultarLicencias
     Private Sub txtSal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSal.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Normalises the balance to two decimals before filtering, so "1500" becomes
-            ' "1500.00". The balance filter only refreshes on Enter or Down.
+            ' "1500.00", and an empty or non-numeric box "0.00". The balance filter only refreshes
+            ' on Enter or Down.
+            If Not IsNumeric(txtSal.Text) Then txtSal.Text = "0"
             txtSal.Text = Format(CDec(txtSal.Text), "##0.00").ToString
             Procesa_grid()
         End If

@@ -117,6 +117,8 @@ Partial Public Class frmSeg_Acceso
                 MessageBox.Show("No existe: " & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
+            ' A row that can't be read, such as one with a null password, counts as no user.
+            strNombre = ""
             MessageBox.Show("Error al leer registro: " & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             cmdDatos.Dispose()

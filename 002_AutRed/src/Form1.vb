@@ -84,11 +84,11 @@ Public Class Form1
         'Asignar el nombre del servidor SQL al objeto de lectura
         strSqlServer = Mid(CurDir, 1, 2) & "\SierraDocs\SqlServer.txt"
         If System.IO.File.Exists(strSqlServer) Then
-            ' Only the first line of SqlServer.txt is read. If Trim fails on it, the server name
-            ' becomes empty.
+            ' Only the first line of SqlServer.txt is read. If it cannot be read, as in an empty
+            ' file, the server name becomes empty.
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
             Try
+                strLinea = LineInput(1)
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""
@@ -151,7 +151,6 @@ Public Class Form1
             ' connection type and combo text are derived from them.
             claServidor.Leer_servidor()
             Asigna_modCnx()
-            modCnx = 1
             Exhibe_modSvrSql()
             Autorizar_Cnx()
             claCalcLicPc.Calcular_LicPc()
@@ -443,6 +442,14 @@ Public Class Form1
         If Not ExisteCarpeta Then
             Try
                 MkDir(strPathSierraDocs)
+            Catch ex As Exception
+            End Try
+        End If
+
+        ExisteCarpeta = Directory.Exists(strPathSierraDocsLoc)
+        If Not ExisteCarpeta Then
+            Try
+                MkDir(strPathSierraDocsLoc)
             Catch ex As Exception
             End Try
         End If

@@ -34,11 +34,12 @@ Public Class Red
         If System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show("Este sistema ya está en ejecución...", "Status", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             Me.Close()
+            Exit Sub
         End If
 
         claServidor.Leer_servidor()
 
-        ' This dialog validates network servers whatever mode LicSvr.key holds, as Form1 forces modCnx = 1.
+        ' This dialog validates network servers whatever mode LicSvr.key holds.
         modAccBD = "010110"
         Asigna_modCnx()
 
@@ -67,8 +68,8 @@ Public Class Red
 
                 bolErrorServidor = claServidor.bolValidaSvr
 
+                If bolErrorServidor = False Then Crear_Nombre()
                 If bolErrorServidor = False Then
-                    Crear_Nombre()
                     Cursor.Current = Cursors.Default
                     MessageBox.Show("Nombre del servidor de RED " & modSvrSql & "  " & Chr(13) & "  " & " AUTORIZADO... ", strNomSvr, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -81,18 +82,20 @@ Public Class Red
 
             Case 4  'Borrar
 
-                ChDir(strPathSierraDocsRed)
                 Cursor.Current = Cursors.Default
 
                 Try
 
-                    ' Deleting a name that has no marker file throws. Any failure here is reported
-                    ' as NO EXISTE.
-                    Kill(strPathSierraDocsRed & "\" & txtRed.Text.Trim)
+                    ' Deleting a name that has no marker file reports NO EXISTE; any other failure
+                    ' shows its error.
+                    ChDir(strPathSierraDocsRed)
+                    My.Computer.FileSystem.DeleteFile(strPathSierraDocsRed & "\" & txtRed.Text.Trim)
                     MessageBox.Show("Nombre del servidor de RED " & txtRed.Text.Trim & "  " & Chr(13) & "BORRADO", "Status", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                Catch ex As Exception
+                Catch ex As IO.FileNotFoundException
                     MessageBox.Show("Nombre del servidor de RED " & txtRed.Text.Trim & "  " & Chr(13) & "NO EXISTE", "Status", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
                 txtRed.Text = ""
@@ -104,17 +107,18 @@ Public Class Red
     End Sub
 
     ''' <summary>
-    ''' The marker file is named after the server and has the icon's content.
+    ''' The marker file is named after the server and has the icon's content. A copy error is shown
+    ''' and sets bolErrorServidor, so the server is not reported as authorized.
     ''' </summary>
     Private Sub Crear_Nombre()
-        ChDir(strPathSierraDocsRed)
-
         Try
+            ChDir(strPathSierraDocsRed)
             str1 = strPathSierraDocsImg
             str2 = strPathSierraDocsRed & "\" & txtRed.Text.Trim
             FileCopy(str1, str2)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bolErrorServidor = True
         End Try
     End Sub
 

@@ -27,6 +27,7 @@ Public Class Erp
             MessageBox.Show("Este sistema ya está en ejecución...", _
             "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
 
         claServidor.Leer_servidor()
@@ -48,8 +49,8 @@ Public Class Erp
                 '
                 'obtengo resultado del error del servidor
                 bolErrorServidor = claServidor.bolValidaSvr
+                If bolErrorServidor = False Then Crear_Nombre()
                 If bolErrorServidor = False Then
-                    Crear_Nombre()
                     Cursor.Current = Cursors.Default
                     MessageBox.Show("Nombre del servidor ERP " & modSvrSql & "  " & Chr(13) & "   AUTORIZADO... ", _
                                 "Conexión ERP autorizada...", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -68,20 +69,22 @@ Public Class Erp
 
             Case 4
 
-                ChDir(strPathSierraDocsErp)
                 Cursor.Current = Cursors.Default
 
                 Try
-                    Kill(Ruta_ServidorErp(txtErp.Text.Trim))
+                    ChDir(strPathSierraDocsErp)
+                    My.Computer.FileSystem.DeleteFile(Ruta_ServidorErp(txtErp.Text.Trim))
                     'Borrado del Servidor
                     MessageBox.Show("Nombre del servidor ERP " & txtErp.Text.Trim & "  " & Chr(13) & "BORRADO", _
                                     "Status", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                     modBaja = True
-                Catch ex As Exception
-                    ' Se ha producido un error.
+                Catch ex As System.IO.FileNotFoundException
                     MessageBox.Show("Nombre del servidor ERP " & txtErp.Text.Trim & "  " & Chr(13) & "NO EXISTE", _
                         "Status", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Catch ex As Exception
+                    ' Se ha producido un error.
+                    MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
                 txtErp.Text = ""
@@ -93,14 +96,15 @@ Public Class Erp
 
     Private Sub Crear_Nombre()
 
-        ChDir(strPathSierraDocsErp)
-
         Try
+            ChDir(strPathSierraDocsErp)
             str1 = strPathSierraDocsImg
             str2 = Ruta_ServidorErp(txtErp.Text.Trim)
             FileCopy(str1, str2)
         Catch ex As Exception
-
+            ' Without its marker the server is not authorized.
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bolErrorServidor = True
         End Try
     End Sub
 

@@ -47,6 +47,7 @@ Public Class Loc
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show("Este sistema ya está en ejecución...", "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
         'Leer el registro del servidor
         claServidor.Leer_servidor()
@@ -72,9 +73,10 @@ Public Class Loc
                     Cursor.Current = Cursors.WaitCursor
                     claServidor.Valida_servidor()
                     bolErrorServidor = claServidor.bolValidaSvr
+                    ' The marker file is written only when the server check succeeded, and the server
+                    ' is authorized only when the marker was written.
+                    If bolErrorServidor = False Then Crear_Nombre()
                     If bolErrorServidor = False Then
-                        ' The marker file is written only when the server check succeeded.
-                        Crear_Nombre()
                         Cursor.Current = Cursors.Default
                         MessageBox.Show("Nombre del servidor LOCAL " & modSvrSql & "  " & Chr(13) & "   AUTORIZADO... ", "Conexión LOCAL autorizada...", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         modAlta = True
@@ -87,18 +89,20 @@ Public Class Loc
                     Cursor.Current = Cursors.Default
                 End If
             Case 4  '  Borrando Servidor Autorizado
-                ChDir(strPathSierraDocsLoc)
                 Cursor.Current = Cursors.Default
                 strNombre = txtLoc.Text.Trim
                 ' This is the same substitution as when authorizing, so the file deleted here has
                 ' the name Crear_Nombre wrote.
                 Sustituir_caracter()
                 Try
-                   Kill(strPathSierraDocsLoc & "\" & strNombre)
+                    ChDir(strPathSierraDocsLoc)
+                    My.Computer.FileSystem.DeleteFile(strPathSierraDocsLoc & "\" & strNombre)
                     MessageBox.Show("Nombre del servidor LOCAL " & strNombre & "  " & Chr(13) & "BORRADO", "Status", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     modBaja = True
-                Catch ex As Exception
+                Catch ex As FileNotFoundException
                     MessageBox.Show("Nombre del servidor LOCAL " & strNombre & "  " & Chr(13) & "NO EXISTE", "Status", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 txtLoc.Text = ""
                 Cursor.Current =  Cursors.Default
@@ -118,15 +122,18 @@ Public Class Loc
 
     End Sub
     ''' <summary>
-    ''' The file name carries the server name, and its contents are a copy of the icon.
+    ''' The file name carries the server name, and its contents are a copy of the icon. A copy
+    ''' error is shown and sets bolErrorServidor, so the server is not reported as authorized.
     ''' </summary>
     Private Sub Crear_Nombre()
-        ChDir(strPathSierraDocsLoc)
         Try
+            ChDir(strPathSierraDocsLoc)
             str1 = strPathSierraDocsImg
             Str2 = strPathSierraDocsLoc & "\" & strNombre
             FileCopy(str1, Str2)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bolErrorServidor = True
         End Try
     End Sub
 
@@ -218,7 +225,7 @@ Public Class Loc
         Dim str1 As String
         For intI = 1 To Len(strNombre)
             str1 = Mid(strNombre, intI, 1)
-            If str1 = ":" OrElse str1 = "*" OrElse str1 = "?" OrElse str1 = ">" OrElse str1 = "<" Then
+            If str1 = ":" OrElse str1 = "*" OrElse str1 = "?" OrElse str1 = ">" OrElse str1 = "<" OrElse str1 = "|" Then
                 Beep()
                 ErrorProv.SetError(txtLoc, "No se permiten los caracteres  / \ : * ? < > |")
                 Return False

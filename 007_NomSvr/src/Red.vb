@@ -31,8 +31,8 @@ Public Class Red
         ' Si ya hay otra instancia de este programa en ejecución, avisar y cerrar esta ventana
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show("Este sistema ya está en ejecución...", "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' Close does not leave this Sub, so the steps below still run.
             Me.Close()
+            Exit Sub
         End If
 
         claServidor.Leer_servidor()
@@ -57,8 +57,8 @@ Public Class Red
                     Cursor.Current = Cursors.WaitCursor
                     claServidor.Valida_servidor()
                     bolErrorServidor = claServidor.bolValidaSvr
+                    If bolErrorServidor = False Then Crear_Nombre()
                     If bolErrorServidor = False Then
-                        Crear_Nombre()
                         Cursor.Current = Cursors.Default
                         MessageBox.Show("Nombre del servidor de RED " & modSvrSql & "  " & Chr(13) & "   AUTORIZADO... ", "Conexión RED autorizada...", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         modAlta = True
@@ -74,17 +74,18 @@ Public Class Red
                 End If
 
             Case 4  'Borrar nombre de servidor
-                ChDir(strPathSierraDocsRed)
                 Cursor.Current = Cursors.Default
                 strNombre = txtRed.Text.Trim
                 Sustituir_caracter()
                 Try
-                    Kill(strPathSierraDocsRed & "\" & strNombre)
+                    ChDir(strPathSierraDocsRed)
+                    My.Computer.FileSystem.DeleteFile(strPathSierraDocsRed & "\" & strNombre)
                     MessageBox.Show("Nombre del servidor de RED " & strNombre & "  " & Chr(13) & "BORRADO", "Status", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     modBaja = True
-                Catch ex As Exception
-                    ' Every failure of Kill ends here, not only a missing file.
+                Catch ex As IO.FileNotFoundException
                     MessageBox.Show("Nombre del servidor de RED " & strNombre & "  " & Chr(13) & "NO EXISTE", "Status", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 txtRed.Text = ""
                 Cursor.Current = Cursors.Default
@@ -104,17 +105,18 @@ Public Class Red
     End Sub
 
     ''' <summary>
-    ''' The marker is a copy of the icon file named after the server. Any copy error is ignored, so
-    ''' no marker may be left.
+    ''' The marker is a copy of the icon file named after the server. A copy error is shown and
+    ''' sets bolErrorServidor, so the server is not reported as authorized.
     ''' </summary>
     Private Sub Crear_Nombre()
-        ChDir(strPathSierraDocsRed)
         Try
+            ChDir(strPathSierraDocsRed)
             str1 = strPathSierraDocsImg
             str2 = strPathSierraDocsRed & "\" & strNombre
             FileCopy(str1, str2)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bolErrorServidor = True
         End Try
     End Sub
 
@@ -185,14 +187,14 @@ Public Class Red
         End If
     End Sub
     ''' <summary>
-    ''' Stops at the first : * ? &gt; or &lt;. An empty name has no characters to reject and returns
+    ''' Stops at the first : * ? &gt; &lt; or |. An empty name has no characters to reject and returns
     ''' True.
     ''' </summary>
     Private Function Valida_Caracter() As Boolean
         For intI = 1 To Len(strNombre)
 
             Select Case Mid(strNombre, intI, 1)
-                Case ":", "*", "?", ">", "<"
+                Case ":", "*", "?", ">", "<", "|"
                     Beep()
                     ErrorProv.SetError(txtRed, "No se permiten los caracteres  / \ : * ? < > |")
                     Return False

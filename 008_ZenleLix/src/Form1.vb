@@ -131,8 +131,8 @@ Public Class Form1
         If System.IO.File.Exists(strSqlServer) Then
             ' File number 1 stays in use until the FileClose below.
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
             Try
+                strLinea = LineInput(1)
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""
@@ -623,23 +623,23 @@ Public Class Form1
         Select Case modCnx
 
             Case 0  'Conexión local
+                ' Checked goes first: when the value changes it raises the CheckedChanged
+                ' handlers, whose Limpiar_Combos must run before the Text assignments below.
+                Me.radLoc.Checked = True
                 Me.cmbLoc.Text = modSvrSql : Me.cmbRed.Text = "" : Me.cmbErp.Text = ""
                 Me.cmbLoc.Enabled = True : Me.cmbRed.Enabled = False : Me.cmbErp.Enabled = False
-                ' When the value changes, this raises radLoc_CheckedChanged, whose Limpiar_Combos
-                ' runs after the Text assignments above.
-                Me.radLoc.Checked = True
                 Me.radLoc.Focus()
 
             Case 1  'Conexión red
+                Me.radRed.Checked = True
                 Me.cmbLoc.Text = "" : Me.cmbRed.Text = modSvrSql : Me.cmbErp.Text = ""
                 Me.cmbLoc.Enabled = False : Me.cmbRed.Enabled = True : Me.cmbErp.Enabled = False
-                Me.radRed.Checked = True
                 Me.cmbRed.Focus()
 
             Case 2  'Conexión Erp
+                Me.radErp.Checked = True
                 Me.cmbLoc.Text = "" : Me.cmbRed.Text = "" : Me.cmbErp.Text = modSvrSql
                 Me.cmbLoc.Enabled = False : Me.cmbRed.Enabled = False : Me.cmbErp.Enabled = True
-                Me.radErp.Checked = True
                 Me.cmbErp.Focus()
 
         End Select

@@ -45,6 +45,7 @@ Partial Public Class ServLoc
         If P1.Length > 1 Then
             MessageBox.Show("Este sistema ya está en ejecución...", "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
         modstrBDSEG = "BDSeg"
         modPswSql = "<sql-password>"
@@ -69,9 +70,12 @@ Partial Public Class ServLoc
                     modErr = True
                 Else
                     Grabar_SvrLoc()
-                    MessageBox.Show("Nombre del servidor local " & Chr(13) & txtLoc.Text.Trim & " autorizado", "Autorizado...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    modErr = False
-                    Me.Close()
+                    ' Grabar_SvrLoc sets bolErrorServidor when SvrLoc could not be written.
+                    If bolErrorServidor = False Then
+                        MessageBox.Show("Nombre del servidor local " & Chr(13) & txtLoc.Text.Trim & " autorizado", "Autorizado...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        modErr = False
+                        Me.Close()
+                    End If
                 End If
                 Cursor.Current = Cursors.Default
                 txtLoc.Focus()
@@ -118,9 +122,9 @@ Partial Public Class ServLoc
 
     Private Sub Leer_SvrLoc()
         'Abrir archivo de texto.
-        ChDir(strPathWinLic)
         intK = 1
         Try
+            ChDir(strPathWinLic)
             objStreamReader = New System.IO.StreamReader(strSvrLoc)
             strLinea = objStreamReader.ReadLine()
             objDesencriptado = FuncCls.DecryptPassword(strLinea)
@@ -141,24 +145,29 @@ Partial Public Class ServLoc
 
             objStreamReader.Close()
         Catch ex As Exception
+            If objStreamReader IsNot Nothing Then objStreamReader.Close()
             MessageBox.Show(ex.Message.ToString & vbCr & "LicPc.key.  Ejecute Licencia Pc en Servidor" & vbCr & "GenKey", "Acceso no autorizado...", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub Grabar_SvrLoc()
-        ChDir(strPathWinLic)
+        bolErrorServidor = False
         Try
-            ' False overwrites the file rather than appending.
-            objStreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strSvrLoc, False)
+            ChDir(strPathWinLic)
             strLinea = ""
             strLinea = strLinea & StrDup(3 - Len(strRegLic.Trim), "0") & strRegLic.Trim
             ' The name is padded with spaces to 60 characters, so the line is 3 licence digits
             ' plus 60 name characters. This matches the reader's fixed positions 1-3 and 4-63. A
-            ' name over 60 characters makes StrDup throw, so nothing is written.
+            ' name over 60 characters, or no licence code read, throws before the file is opened,
+            ' so SvrLoc keeps its contents and the error is shown.
             strLinea = strLinea & strNomSvrLoc & StrDup(60 - Len(strNomSvrLoc), " ")
             objEncriptado = FuncCls.EncryptPassword(strLinea)
+            ' False overwrites the file rather than appending.
+            objStreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strSvrLoc, False)
             objStreamWriter.WriteLine(objEncriptado.ToString)
             objStreamWriter.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "No autorizado...", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bolErrorServidor = True
         End Try
     End Sub
 
