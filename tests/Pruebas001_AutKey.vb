@@ -93,7 +93,9 @@ Public Class Pruebas001_AutKey
         frm.cmbPer.SelectedIndex = 1
         Assert.Equal({"000001"}, Licencias(frm))
         Pulsar(frm.tbaPrincipal, 6)
+        frm.txtSal.Text = "abc"
         frm.cmbSignoS.SelectedItem = ">="
+        Assert.Equal("0.00", frm.txtSal.Text)
         frm.txtSal.Text = "abc"
         Llamar(frm, "txtSal_KeyDown", frm.txtSal, New KeyEventArgs(Keys.Enter))
         Assert.Equal("0.00", frm.txtSal.Text)

@@ -202,6 +202,8 @@ Public Class frmAut_ConsultarLicencias
         ' sign is picked.
         strFilDias = "(aDia " & cmbSigno.SelectedItem & " " & PreparaStr(ctxtDias.Text) & ")"
         strFilPer = "(aPer = " + PreparaStr(cmbPer.SelectedIndex.ToString) & ")"
+        ' A balance box that is not a number filters as 0.00, as Enter leaves it.
+        If Not IsNumeric(txtSal.Text) Then txtSal.Text = "0.00"
         strFilSal = "(aSal " & cmbSignoS.SelectedItem & " " & PreparaStr(txtSal.Text) & ")"
         strFilAct = "(aSta = " + PreparaStr("1") & ")"
     End Sub
