@@ -7,7 +7,7 @@ Public Class Pruebas002_AutRed
         File.WriteAllText(Archivo("SierraDocs/Imag/sierra.ico"), "ico")
         File.WriteAllText(Archivo("SierraDocs/Loc/(local)"), "ico")
         File.WriteAllText(Archivo("SierraDocs/Red/localhost"), "ico")
-        Guardar_servidor("localhost", strAccBD, "010110")
+        Guardar_servidor("(local)", strAccBD, strAccBD)
         Sql("BDSeg", "DELETE FROM SegUsuarios; INSERT INTO SegUsuarios VALUES ('7', '1', 'Ana', 'Admin', 'secreto', '1', '111')")
         AlDialogo = Sub(dlg)
                         Dim acceso = DirectCast(dlg, AutRed.frmSeg_Acceso)
@@ -28,11 +28,13 @@ Public Class Pruebas002_AutRed
         Assert.Equal(Pruebas003_004_LicenciaPc.LicenciasEsperadas()(0), frm.sbaPrincipal.Panels(1).Text)
         Assert.Equal({"(local)"}, frm.cmbLoc.Items.Cast(Of String).ToArray())
         Assert.Equal({"localhost"}, frm.cmbRed.Items.Cast(Of String).ToArray())
-        Assert.True(frm.radLoc.Checked)
-        Assert.True(frm.cmbLoc.Enabled)
+        Assert.True(frm.radRed.Checked)
+        Assert.True(frm.cmbRed.Enabled)
+        frm.cmbRed.SelectedItem = "localhost"
         Pulsar(frm.tbaPrincipal, 4)
-        Vio("(local)  " & vbCr & "   AUTORIZADO")
-        Assert.StartsWith("(local)".PadRight(50), New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0)))
+        Vio("localhost  " & vbCr & "   AUTORIZADO")
+        Dim strLinea As String = New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0))
+        Assert.Equal("localhost".PadRight(50) & "010110010010", strLinea.Substring(0, 50) & strLinea.Substring(58))
         frm.Close()
     End Sub
 
@@ -67,7 +69,6 @@ Public Class Pruebas002_AutRed
     <Fact>
     Public Sub Red_tras_guardar_Local_valida_en_red_graba_y_borra()
         Dim frm = Arrancar("010010", "7", "secreto")
-        frm.radRed.Checked = True
         AlDialogo = Sub(dlg)
                         Dim red = DirectCast(dlg, AutRed.Red)
                         red.txtRed.Text = "nadie.invalid"
@@ -94,11 +95,6 @@ Public Class Pruebas002_AutRed
         Vio("127.0.0.1  " & vbCr & "BORRADO")
         Vio("127.0.0.1  " & vbCr & "NO EXISTE")
         Assert.DoesNotContain("127.0.0.1", frm.cmbRed.Items.Cast(Of String))
-        frm.cmbRed.SelectedItem = "localhost"
-        Pulsar(frm.tbaPrincipal, 4)
-        Vio("localhost  " & vbCr & "   AUTORIZADO")
-        Dim strLinea As String = New NomSvr.EncDecMD5().DecryptPassword(File.ReadAllLines(Archivo("WinLic/LicSvr.key"))(0))
-        Assert.Equal("localhost".PadRight(50) & "010110", strLinea.Substring(0, 50) & strLinea.Substring(58, 6))
         frm.Close()
     End Sub
 

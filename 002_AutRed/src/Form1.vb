@@ -151,6 +151,7 @@ Public Class Form1
             ' connection type and combo text are derived from them.
             claServidor.Leer_servidor()
             Asigna_modCnx()
+            modCnx = 1
             Exhibe_modSvrSql()
             Autorizar_Cnx()
             claCalcLicPc.Calcular_LicPc()

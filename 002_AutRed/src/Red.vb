@@ -39,7 +39,7 @@ Public Class Red
 
         claServidor.Leer_servidor()
 
-        ' This dialog validates network servers whatever mode LicSvr.key holds.
+        ' This dialog validates network servers whatever mode LicSvr.key holds, as Form1 forces modCnx = 1.
         modAccBD = "010110"
         Asigna_modCnx()
 
