@@ -146,7 +146,7 @@ Public Class frmAut_ConsultarLicencias
             ' "1500.00", and an empty or non-numeric box "0.00". The balance filter only refreshes
             ' on Enter or Down.
             If Not IsNumeric(txtSal.Text) Then txtSal.Text = "0"
-            txtSal.Text = Format(CDec(txtSal.Text), "##0.00").ToString
+            txtSal.Text = Format(CDec(txtSal.Text), "##0.00")
             Procesa_grid()
         End If
     End Sub
@@ -331,7 +331,7 @@ Public Class frmAut_ConsultarLicencias
 		cnnBDCxc.ConnectionString = modstrCnnBDCxc
 		cnnBDCxc.Open()
 		' The date is passed as a yyyyMMdd string to both sums.
-		strFechaG = Format(Today.Date, "yyyyMMdd").ToString
+		strFechaG = Format(Today.Date, "yyyyMMdd")
 		For intI = 0 To davLicencias.Count - 1
 			'*** Barra de progreso ***
 			PBar1.PerformStep()
@@ -419,7 +419,7 @@ Public Class frmAut_ConsultarLicencias
                 End If
             End If
         Catch exc As Exception
-            MessageBox.Show(exc.Message.ToString)
+            MessageBox.Show(exc.Message)
         Finally
             'Liberar recursos ......
             cmdCli.Dispose()

@@ -98,7 +98,7 @@ Partial Public Class frmSeg_Acceso
             cnnBDSEG.Open()
             strUsuarios = "SELECT * FROM SegUsuarios WHERE SegUsuarios_ClaveUsuario = @ClaveUsuario"
             cmdDatos = New SqlCommand(strUsuarios, cnnBDSEG)
-            cmdDatos.Parameters.AddWithValue("@ClaveUsuario", cintClaveUsuario.Text.ToString.Trim)
+            cmdDatos.Parameters.AddWithValue("@ClaveUsuario", cintClaveUsuario.Text.Trim)
             darTemp = cmdDatos.ExecuteReader
             If darTemp.HasRows Then
                 If darTemp.Read() Then
