@@ -41,7 +41,7 @@ Partial Class frmAut_ConsultarLicencias
 	Friend WithEvents LicPc As AutKey.DataGridTextBoxColumnNoActiveCell
 	Friend WithEvents LicCon As AutKey.DataGridTextBoxColumnNoActiveCell
 	Friend WithEvents Dias As AutKey.DataGridTextBoxColumnNoActiveCell
-	Friend WithEvents txtGpr As System.Windows.Forms.GroupBox
+	Friend WithEvents grpFiltros As System.Windows.Forms.GroupBox
 	Friend WithEvents txtZon As System.Windows.Forms.TextBox
 	Friend WithEvents Label2 As System.Windows.Forms.Label
 	Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -85,7 +85,7 @@ Partial Class frmAut_ConsultarLicencias
 		Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle
 		Me.PicLogo = New System.Windows.Forms.PictureBox
 		Me.ToolTip2 = New System.Windows.Forms.ToolTip(Me.components)
-		Me.txtGpr = New System.Windows.Forms.GroupBox
+		Me.grpFiltros = New System.Windows.Forms.GroupBox
 		Me.txtSal = New System.Windows.Forms.TextBox
 		Me.cmbSignoS = New System.Windows.Forms.ComboBox
 		Me.Label4 = New System.Windows.Forms.Label
@@ -131,7 +131,7 @@ Partial Class frmAut_ConsultarLicencias
 		Me.GroupBox1.SuspendLayout()
 		CType(Me.grdLicencias, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.PicLogo, System.ComponentModel.ISupportInitialize).BeginInit()
-		Me.txtGpr.SuspendLayout()
+		Me.grpFiltros.SuspendLayout()
 		Me.GroupBox2.SuspendLayout()
 		Me.SuspendLayout()
 		'
@@ -172,24 +172,24 @@ Partial Class frmAut_ConsultarLicencias
 		Me.PicLogo.TabIndex = 48
 		Me.PicLogo.TabStop = False
 		'
-		'txtGpr
+		'grpFiltros
 		'
-		Me.txtGpr.Controls.Add(Me.txtSal)
-		Me.txtGpr.Controls.Add(Me.cmbSignoS)
-		Me.txtGpr.Controls.Add(Me.Label4)
-		Me.txtGpr.Controls.Add(Me.Label3)
-		Me.txtGpr.Controls.Add(Me.Label2)
-		Me.txtGpr.Controls.Add(Me.txtGpo)
-		Me.txtGpr.Controls.Add(Me.txtZon)
-		Me.txtGpr.Controls.Add(Me.cmbSigno)
-		Me.txtGpr.Controls.Add(Me.ctxtDias)
-		Me.txtGpr.Controls.Add(Me.Label33)
-		Me.txtGpr.Location = New System.Drawing.Point(735, 606)
-		Me.txtGpr.Name = "txtGpr"
-		Me.txtGpr.Size = New System.Drawing.Size(254, 48)
-		Me.txtGpr.TabIndex = 54
-		Me.txtGpr.TabStop = False
-		Me.ToolTip2.SetToolTip(Me.txtGpr, "Filtros")
+		Me.grpFiltros.Controls.Add(Me.txtSal)
+		Me.grpFiltros.Controls.Add(Me.cmbSignoS)
+		Me.grpFiltros.Controls.Add(Me.Label4)
+		Me.grpFiltros.Controls.Add(Me.Label3)
+		Me.grpFiltros.Controls.Add(Me.Label2)
+		Me.grpFiltros.Controls.Add(Me.txtGpo)
+		Me.grpFiltros.Controls.Add(Me.txtZon)
+		Me.grpFiltros.Controls.Add(Me.cmbSigno)
+		Me.grpFiltros.Controls.Add(Me.ctxtDias)
+		Me.grpFiltros.Controls.Add(Me.Label33)
+		Me.grpFiltros.Location = New System.Drawing.Point(735, 606)
+		Me.grpFiltros.Name = "grpFiltros"
+		Me.grpFiltros.Size = New System.Drawing.Size(254, 48)
+		Me.grpFiltros.TabIndex = 54
+		Me.grpFiltros.TabStop = False
+		Me.ToolTip2.SetToolTip(Me.grpFiltros, "Filtros")
 		'
 		'txtSal
 		'
@@ -585,7 +585,7 @@ Partial Class frmAut_ConsultarLicencias
 		Me.Controls.Add(Me.PBar1)
 		Me.Controls.Add(Me.GroupBox2)
 		Me.Controls.Add(Me.lblTot)
-		Me.Controls.Add(Me.txtGpr)
+		Me.Controls.Add(Me.grpFiltros)
 		Me.Controls.Add(Me.tbaPrincipal)
 		Me.Controls.Add(Me.PicLogo)
 		Me.Controls.Add(Me.GroupBox1)
@@ -598,8 +598,8 @@ Partial Class frmAut_ConsultarLicencias
 		Me.GroupBox1.ResumeLayout(False)
 		CType(Me.grdLicencias, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.PicLogo, System.ComponentModel.ISupportInitialize).EndInit()
-		Me.txtGpr.ResumeLayout(False)
-		Me.txtGpr.PerformLayout()
+		Me.grpFiltros.ResumeLayout(False)
+		Me.grpFiltros.PerformLayout()
 		Me.GroupBox2.ResumeLayout(False)
 		Me.ResumeLayout(False)
 		Me.PerformLayout()
