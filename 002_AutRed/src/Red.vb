@@ -18,7 +18,6 @@ Public Class Red
     Dim bolErrorServidor As Boolean
     Dim strNomSvr As String
     Dim strServerAnt As String
-    Dim str1, str2 As String
 
     Public Sub New()
         MyBase.New()
@@ -113,9 +112,7 @@ Public Class Red
     Private Sub Crear_Nombre()
         Try
             ChDir(strPathSierraDocsRed)
-            str1 = strPathSierraDocsImg
-            str2 = strPathSierraDocsRed & "\" & txtRed.Text.Trim
-            FileCopy(str1, str2)
+            FileCopy(strPathSierraDocsImg, strPathSierraDocsRed & "\" & txtRed.Text.Trim)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             bolErrorServidor = True
