@@ -101,8 +101,7 @@ Public Class Form1
 
 
     Private Sub tbaPrincipal_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbaPrincipal.ButtonClick
-        Dim idx As Integer = tbaPrincipal.Buttons.IndexOf(e.Button)
-        Select Case idx
+        Select Case tbaPrincipal.Buttons.IndexOf(e.Button)
             Case 2
                 Inicializar_Clave()
                 Inicializar_Campos()
@@ -186,32 +185,32 @@ Public Class Form1
             If darAut.HasRows Then
                 If darAut.Read Then
                     Try
-                        txtCveSnc.Text = darAut.GetString(26).ToString.Trim
+                        txtCveSnc.Text = darAut.GetString(26).Trim
                     Catch ex As Exception
                         txtCveSnc.Text = ""
                     End Try
                     Try
-                        lblNomFis.Text = darAut.GetString(3).ToString.Trim
+                        lblNomFis.Text = darAut.GetString(3).Trim
                     Catch ex As Exception
                         lblNomFis.Text = ""
                     End Try
                     Try
-                        lblNomCom.Text = darAut.GetString(4).ToString.Trim
+                        lblNomCom.Text = darAut.GetString(4).Trim
                     Catch ex As Exception
                         lblNomCom.Text = ""
                     End Try
                     Try
-                        lblCn.Text = darAut.GetString(7).ToString.Trim
+                        lblCn.Text = darAut.GetString(7).Trim
                     Catch ex As Exception
                         lblCn.Text = ""
                     End Try
                     Try
-                        lblPos.Text = darAut.GetString(9).ToString.Trim
+                        lblPos.Text = darAut.GetString(9).Trim
                     Catch ex As Exception
                         lblPos.Text = ""
                     End Try
                     Try
-                        lblRem.Text = darAut.GetString(10).ToString.Trim
+                        lblRem.Text = darAut.GetString(10).Trim
                     Catch ex As Exception
                         lblRem.Text = ""
                     End Try
@@ -271,8 +270,8 @@ Public Class Form1
             intLicConCve = 0
         End Try
 
-        lblConLic.Text = Format(intLicConCve, "##0").ToString
-        lblTot.Text = Format(intLicTot, "##0").ToString
+        lblConLic.Text = Format(intLicConCve, "##0")
+        lblTot.Text = Format(intLicTot, "##0")
 
         Try
             decPorc = ((intLicConCve / intLicTot) * 100)
@@ -280,7 +279,7 @@ Public Class Form1
             decPorc = 0
         End Try
         decPorc = Math.Round(decPorc, 1)
-        lblPorc.Text = Format(decPorc, "##0.0").ToString
+        lblPorc.Text = Format(decPorc, "##0.0")
 
         cnnBDAut.Close()
         cnnBDAut.Dispose()
@@ -407,7 +406,6 @@ Public Class Form1
             datCdx = dasCdx.Tables.Item("grdCdx")
 
             If Not dasCdx Is Nothing Then
-                davCdx = New DataView
                 davCdx = dasCdx.Tables.Item("grdCdx").DefaultView
                 grdCdx.DataSource = davCdx
                 ' Rows, not CurrentRowIndex: mono's DataGrid gives row 0 for an empty list too.
@@ -417,7 +415,7 @@ Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            MessageBox.Show("Error al exhibir grid: " & CStr(Err.Number) & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Error al exhibir grid: " & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             dapCdx.Dispose()
             dasCdx.Dispose()
