@@ -20,7 +20,6 @@ Public Class Erp
     Dim bolErrorServidor As Boolean
 
     Dim strNomSvr, strServerAnt As String
-    Dim str1, str2 As String
 
     Private Sub Erp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
@@ -98,9 +97,7 @@ Public Class Erp
 
         Try
             ChDir(strPathSierraDocsErp)
-            str1 = strPathSierraDocsImg
-            str2 = Ruta_ServidorErp(txtErp.Text.Trim)
-            FileCopy(str1, str2)
+            FileCopy(strPathSierraDocsImg, Ruta_ServidorErp(txtErp.Text.Trim))
         Catch ex As Exception
             ' Without its marker the server is not authorized.
             MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)

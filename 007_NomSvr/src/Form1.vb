@@ -275,8 +275,7 @@ Public Class Form1
     End Sub
 
     Private Sub Asigna_modCnx()
-        Dim Autorizar As String = modAccBD
-        Select Case Autorizar
+        Select Case modAccBD
             ' Any code other than these three falls back to local mode.
             Case "010010" : modCnx = 0 : strNomSvr = "Servidor LOCAL"
             Case "010110" : modCnx = 1 : strNomSvr = "Servidor de RED"

@@ -35,8 +35,6 @@ Public Class Loc
     Private bolErrorServidor As Boolean
     Private strNomSvr As String
     Private strServerAnt As String
-    Private str1 As String
-    Private str2 As String
     Private strNombre As String
     Private intI As Integer
 
@@ -128,9 +126,7 @@ Public Class Loc
     Private Sub Crear_Nombre()
         Try
             ChDir(strPathSierraDocsLoc)
-            str1 = strPathSierraDocsImg
-            Str2 = strPathSierraDocsLoc & "\" & strNombre
-            FileCopy(str1, Str2)
+            FileCopy(strPathSierraDocsImg, strPathSierraDocsLoc & "\" & strNombre)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             bolErrorServidor = True

@@ -16,7 +16,6 @@ Public Class Red
     Dim bolErrorServidor As Boolean
     Dim strNomSvr As String
     Dim strServerAnt As String
-    Dim str1, str2 As String
 
     Dim strNombre As String
     Dim intI As Integer
@@ -111,9 +110,7 @@ Public Class Red
     Private Sub Crear_Nombre()
         Try
             ChDir(strPathSierraDocsRed)
-            str1 = strPathSierraDocsImg
-            str2 = strPathSierraDocsRed & "\" & strNombre
-            FileCopy(str1, str2)
+            FileCopy(strPathSierraDocsImg, strPathSierraDocsRed & "\" & strNombre)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             bolErrorServidor = True
