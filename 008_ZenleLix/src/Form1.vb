@@ -897,9 +897,9 @@ Public Class Form1
                     , Optional ByVal Password As String = "" _
                     , Optional ByVal DataSource As String = "") As String
 
-        ' 1 is ConnectionState.Open. Returns "" on success and the error text on failure; the
+        ' Returns "" on success and the error text on failure; the
         ' Finally closes and disposes the connection either way, so this only tests reachability.
-        If cnnBDSeg.State <> 1 Then
+        If cnnBDSeg.State <> ConnectionState.Open Then
 
             Try
 

@@ -13,8 +13,6 @@ Partial Public Class ServLoc
     Dim bolErrorServidor As Boolean
     Dim strNomSvr As String
     Dim strServerAnt As String
-    Dim str1 As String
-    Dim str2 As String
     Dim strNombre As String
     Dim intI As Integer
     Dim intK As Integer
@@ -38,11 +36,10 @@ Partial Public Class ServLoc
         InitializeComponent()
     End Sub
 
-    Private Sub Loc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ServLoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The process list includes this running copy, so more than one entry means another copy
         ' is already open.
-        Dim P1() As Process = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
-        If P1.Length > 1 Then
+        If System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show("Este sistema ya está en ejecución...", "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
             Exit Sub
