@@ -78,12 +78,9 @@ Public Class frmSS_AutorizarEmpresa
         If Not dasLicencias Is Nothing Then
             ' Read through the table's DefaultView, which the grid displays, so the index matches
             ' the grid's row order.
-            strLicencias = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_ClaveLicencia").ToString
-            modClaveLicencia = strLicencias
-            strLicencias = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_NombreFiscal").ToString
-            modNombreEmpresa = strLicencias
-            strLicencias = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_Codigo").ToString
-            modCodigo = strLicencias
+            modClaveLicencia = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_ClaveLicencia").ToString
+            modNombreEmpresa = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_NombreFiscal").ToString
+            modCodigo = davLicencias.Item(grdLicencias.CurrentRowIndex).Row("SegLicencias_Codigo").ToString
         End If
     End Sub
     Private Sub Tool_tips()
@@ -157,7 +154,7 @@ Public Class frmSS_AutorizarEmpresa
 
             End If
         Catch exc
-            MessageBox.Show("Error al exhibir grid:" & CStr(Err.Number) & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Error al exhibir grid:" & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Runs whether or not the fill succeeded.
             If Not dapLicencias Is Nothing Then
